@@ -369,7 +369,7 @@ Partial Public Class frmH2540HR
 
         'フリーコード検索条件
         If gudt検索条件.lstTenpo Is Nothing = False AndAlso gudt検索条件.lstTenpo.Count <> 0 Then
-            str売変_Where = "  AND  bhn.TENPO  IN(" & String.Join(",", gudt検索条件.lstTenpo.Select(Function(r) r.strFrom)) & ")" & vbCrLf
+            str売変_Where = "  AND  bhn.TENPO  IN(" & String.Join(",", gudt検索条件.lstTenpo.Select(Function(r) r.Cd)) & ")" & vbCrLf
         End If
 
 

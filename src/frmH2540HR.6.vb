@@ -738,10 +738,10 @@ Partial Public Class frmH2540HR
                 code = CType(DirectCast(mrsMEISAI.CurrentRow, Section).Cells("SIIRE").Value, Object)
             End If
 
-            ' The path is gstrImageUrl + MAKER + "\" + HINBAN + ".jpg". No separator is added
-            ' after gstrImageUrl, so it must end with one. For example, MAKER "M01" and HINBAN
-            ' "A123" give "...M01\A123.jpg".
-            PictureBox1.ImageLocation = String.Format("{0}{1}\{2}.jpg", gstrImageUrl, CType(DirectCast(mrsMEISAI.CurrentRow, Section).Cells("MAKER").Value, Object), CType(DirectCast(mrsMEISAI.CurrentRow, Section).Cells("HINBAN").Value, Object))
+            ' The path is gstrImageUrl + code (MAKER, or SIIRE when gintSwitchMakerSiire is 1) + "\"
+            ' + HINBAN + ".jpg". No separator is added after gstrImageUrl, so it must end with one.
+            ' For example, code "M01" and HINBAN "A123" give "...M01\A123.jpg".
+            PictureBox1.ImageLocation = String.Format("{0}{1}\{2}.jpg", gstrImageUrl, code, CType(DirectCast(mrsMEISAI.CurrentRow, Section).Cells("HINBAN").Value, Object))
         End If
     End Sub
 

@@ -411,7 +411,7 @@ Partial Public Class frmH2540HR
         'WHERE句
         '店舗
         If gudt検索条件.lstTenpo Is Nothing = False AndAlso gudt検索条件.lstTenpo.Count <> 0 Then
-            strTENPO = "  AND  A.TENPO  IN(" & String.Join(",", gudt検索条件.lstTenpo.Select(Function(t) CStr(t))) & ")" & vbNewLine
+            strTENPO = "  AND  A.TENPO  IN(" & String.Join(",", gudt検索条件.lstTenpo.Select(Function(t) CStr(t.Cd))) & ")" & vbNewLine
         End If
 
         If gudt検索条件.intmaker_Sel <> 0 Then
