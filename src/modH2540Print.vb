@@ -246,6 +246,7 @@ Module modH2540Print
         Public Sub New(ByVal grp As Graphics, ByVal blnPreview As Boolean)
             mgrp = grp
             ' Mono は文字の位置に PageUnit を使わないので、印刷はポイント、プレビューは 1/100 インチ（画素）のまま描く
+            ' 印刷の文字はポイント指定だと 96/72 倍に大きくなるので、ワールド単位（＝ポイント）で作る
             If blnPreview Then
                 mdblK = 1
             Else
@@ -253,7 +254,7 @@ Module modH2540Print
             End If
             mpen = New Pen(Color.Black, 0.5!)
             For intI As Integer = 0 To 2
-                mfnt(intI) = New Font(mstrFontNm, msngSize(intI), If(intI = 2, FontStyle.Bold, FontStyle.Regular), GraphicsUnit.Point)
+                mfnt(intI) = New Font(mstrFontNm, msngSize(intI), If(intI = 2, FontStyle.Bold, FontStyle.Regular), If(blnPreview, GraphicsUnit.Point, GraphicsUnit.World))
             Next
         End Sub
 
