@@ -1,5 +1,6 @@
 ' Stand-in for the company's function-key panel cntFkeyPanel.cntFkeyPanel: a message line, a progress
-' bar and 12 key buttons showing keys 1-12, or keys 13-24 while Shift is held (cntsubFP_Disp(2)).
+' bar and 12 key buttons showing keys 1-12, or keys 13-24 while the form shows the second row
+' (cntsubFP_Disp(2) on Shift); keys and clicks follow the row shown.
 Imports System.Drawing
 Imports System.Windows.Forms
 
@@ -96,8 +97,6 @@ Namespace cntFkeyPanel
 
         ' // キー入力（n = 1..24）：２段目表示中は F1..F12 を 13..24 とする
         Public Sub cntFkey_Down_Chk(ByVal intKey As Integer)
-            ' // ２段目のまま Shift が離されていれば（ダイアログ中に離した時など）１段目に戻す
-            If mintOffset = 12 AndAlso (ModifierKeys And Keys.Shift) <> Keys.Shift Then cntsubFP_Disp(1)
             If intKey <= 12 Then intKey += mintOffset
             If intKey >= 1 AndAlso intKey <= 24 AndAlso mcntFPintF_FUNC(intKey) Then
                 RaiseEvent cntFkey_Down(intKey)
