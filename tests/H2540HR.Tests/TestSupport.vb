@@ -41,12 +41,7 @@ Friend Module TestSupport
         Return frm
     End Function
 
-    ''' <summary>次に開く typ のモーダル画面に handler で応答する（handler が閉じる）。</summary>
-    Friend Sub subモーダル応答(ByVal typ As Type, ByVal handler As Action(Of Form))
-        fncモーダル応答(typ, handler)
-    End Sub
-
-    ''' <summary>subモーダル応答 と同じ。返す Timer を Dispose すると待つのをやめる（出なかった時に次のテストへ残さない）。</summary>
+    ''' <summary>次に開く typ のモーダル画面に handler で応答する（handler が閉じる）。返す Timer を Dispose すると待つのをやめる。</summary>
     Friend Function fncモーダル応答(ByVal typ As Type, ByVal handler As Action(Of Form)) As Timer
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
