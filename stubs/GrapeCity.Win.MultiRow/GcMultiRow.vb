@@ -87,6 +87,8 @@ Namespace GrapeCity.Win.MultiRow
                 Return mDataSource
             End Get
             Set(ByVal value As Object)
+                ' 連結中のものを再設定しても何もしない (行の追加・削除は ListChanged で反映済み)
+                If value IsNot Nothing AndAlso value Is mDataSource Then Return
                 If mView IsNot Nothing Then RemoveHandler mView.ListChanged, AddressOf View_ListChanged
                 mDataSource = value
                 mView = If(TypeOf value Is DataTable, DirectCast(value, DataTable).DefaultView, TryCast(value, DataView))

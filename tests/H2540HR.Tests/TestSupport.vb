@@ -57,12 +57,16 @@ Friend Module TestSupport
     ''' <summary>act の中で出る MsgBox の本文を返す（OK で閉じる）。出なければ Nothing。</summary>
     Friend Function fncメッセージ(ByVal act As Action) As String
         Dim strMsg As String = Nothing
+        Dim blnEnd As Boolean = False
         Dim typ As Type = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic)
         subモーダル応答(typ, Sub(f)
+                              ' act の後に出たものは後の呼び出しの分なので、閉じずに残す
+                              If blnEnd Then Return
                               strMsg = CStr(typ.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
                               f.Close()
                           End Sub)
         act()
+        blnEnd = True
         Return strMsg
     End Function
 
