@@ -60,7 +60,7 @@ Public Class mFrmクラス選択
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         mintClass_Max = mdtbClass.Rows.Count
-        ReDim mudtClass_SET(mintClass_Max)
+        ReDim mudtClass_SET(mintClass_Max - 1)
         For i As Integer = 0 To mintClass_Max - 1
             mudtClass_SET(i).blnSEL = lstClass.GetItemChecked(i)
             mudtClass_SET(i).intCd = CInt(mdtbClass.Rows(i)("CD"))

@@ -89,7 +89,7 @@ Namespace frm選択共通
             Dim lstNM As New List(Of String)
 
             mblnOutFlag = False
-            Text = mstr名称 & "選択"
+            Text = mstr名称.Trim() & "選択"
             lblTitle.Text = Text
 
             Using cmd As Oracle.DataAccess.Client.OracleCommand = gobjcommDB.mcnnMate.CreateCommand()
