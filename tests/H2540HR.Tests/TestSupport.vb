@@ -41,8 +41,8 @@ Friend Module TestSupport
         Return frm
     End Function
 
-    ''' <summary>次に開く typ のモーダル画面に handler で応答する（handler が閉じる）。</summary>
-    Friend Sub subモーダル応答(ByVal typ As Type, ByVal handler As Action(Of Form))
+    ''' <summary>次に開く typ のモーダル画面に handler で応答する（handler が閉じる）。待ちのタイマーを返す。</summary>
+    Friend Function subモーダル応答(ByVal typ As Type, ByVal handler As Action(Of Form)) As Timer
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
                                  Dim frm As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) typ.IsInstanceOfType(f) AndAlso f.Visible)
@@ -52,17 +52,19 @@ Friend Module TestSupport
                                  End If
                              End Sub
         tmr.Start()
-    End Sub
+        Return tmr
+    End Function
 
     ''' <summary>act の中で出る MsgBox の本文を返す（OK で閉じる）。出なければ Nothing。</summary>
     Friend Function fncメッセージ(ByVal act As Action) As String
         Dim strMsg As String = Nothing
         Dim typ As Type = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic)
-        subモーダル応答(typ, Sub(f)
-                              strMsg = CStr(typ.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
-                              f.Close()
-                          End Sub)
+        Dim tmr As Timer = subモーダル応答(typ, Sub(f)
+                                                  strMsg = CStr(typ.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
+                                                  f.Close()
+                                              End Sub)
         act()
+        tmr.Dispose()   ' 出なかった時、後のテストの MsgBox を拾わないように
         Return strMsg
     End Function
 
