@@ -237,6 +237,7 @@ Partial Public Class frmH2540HR
 
                 End If
 
+                .Dispose()
             End With
 
         End If
@@ -271,6 +272,7 @@ Partial Public Class frmH2540HR
 
                 End If
 
+                .Dispose()
             End With
 
         End If
@@ -291,6 +293,7 @@ Partial Public Class frmH2540HR
                 gudt検索条件.lstSiireHinban = .SelectedData
             End If
 
+            .Dispose()
         End With
     End Sub
 
@@ -316,6 +319,7 @@ Partial Public Class frmH2540HR
                 gudt検索条件.lstTenpo = .SelectedData
                 gudt検索条件.lstZaikoTenpo = .ZaikoSelectedData
             End If
+            .Dispose()
         End With
     End Sub
 

@@ -296,7 +296,7 @@ Partial Public Class frmH2540HR
                 ' caption.
                 .mstr名称 = Replace(Replace(gudt項目Data(8).mstrName, "*", ""), ":", "")
                 .mintmaker_Max = gudt検索条件.intmaker_Max
-                If gudt項目Data(8).mintFlag = 1 Then
+                If gudt項目Data(5).mintFlag = 1 Then
                     .mintGroup_S = gudt項目Data(8).mlngInitFrom
                     If gudt項目Data(5).mintToTxtFlag = 0 Then
                         .mintGroup_E = gudt項目Data(8).mlngInitFrom

@@ -437,6 +437,7 @@ Partial Public Class frmH2540HR
                 '' 印刷中判断フラグ：２を設定する
                 gintPrintType = 2
                 objform.ShowDialog()
+                objform.Dispose()
                 objform = Nothing
 
                 Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -474,6 +475,7 @@ Partial Public Class frmH2540HR
                     '' PDF出力フラグ：３を設定する
                     gintPrintType = 3
                     objform.ShowDialog()
+                    objform.Dispose()
                     objform = Nothing
                 End If
                 '' 対応（終了）
@@ -522,6 +524,7 @@ Partial Public Class frmH2540HR
                 ' レイアウト一覧表出力：１を設定する
                 gintPrintType = 1
                 objform.ShowDialog()
+                objform.Dispose()
                 objform = Nothing
 
                 Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -566,6 +569,7 @@ Partial Public Class frmH2540HR
             Case 16
                 frmSetting = New frmH2540HR_設定()
                 frmSetting.ShowDialog()
+                frmSetting.Dispose()
                 frmSetting = Nothing
                 CntFP.cntsubFP_Disp(1)
                 subSetFocus_KeyControl()
@@ -753,7 +757,6 @@ Partial Public Class frmH2540HR
         ' cboTanto's SelectedIndex must match the row order of gdtbTANTO.
         txtTanto.Text = gdtbTANTO.Rows(cboTanto.SelectedIndex)("CD").ToString
         lblTantoNM.Text = gdtbTANTO.Rows(cboTanto.SelectedIndex)("NM").ToString
-        cboTanto.Width -= lblTantoNM.Width
         btn選択_メーカー.Focus()
     End Sub
 

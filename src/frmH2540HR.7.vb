@@ -156,8 +156,8 @@ Partial Public Class frmH2540HR
             .rbn_品番.Text = gudtラジオボックス項目Data(2).mstrchkNm1.Trim
             .rbn_SKU.Text = gudtラジオボックス項目Data(2).mstrchkNm2.Trim
 
-            .rbn_SKU.Checked = gudtラジオボックス項目Data(2).mblnchkNm1_Chk
-            .rbn_品番.Checked = gudtラジオボックス項目Data(2).mblnchkNm2_Chk
+            .rbn_品番.Checked = gudtラジオボックス項目Data(2).mblnchkNm1_Chk
+            .rbn_SKU.Checked = gudtラジオボックス項目Data(2).mblnchkNm2_Chk
 
             .lbl投入期間.Text = gudt項目Data(20).mstrName.Trim
             .lbl店舗.Text = gudt項目Data(1).mstrName.Trim

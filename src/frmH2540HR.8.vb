@@ -441,6 +441,7 @@ Partial Public Class frmH2540HR
 
         ''一時テーブル登録処理
         Cnt = 0
+        Try
         While (rdrTarget.Read)
 
             If gudt検索条件.lstZaikoTenpo IsNot Nothing AndAlso gudt検索条件.lstZaikoTenpo.Count <> 0 Then
@@ -664,9 +665,11 @@ Partial Public Class frmH2540HR
         End While
         sw.Stop()
 
+        Finally
         If rdrTarget IsNot Nothing Then
             rdrTarget.Close()
         End If
+        End Try
 
         Return result
     End Function

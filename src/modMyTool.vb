@@ -233,6 +233,7 @@ Module modMyTool
             If strFromTextBox.mblnOutFlag Then
                 txtTextBox.Text = Format(strFromTextBox.mdtmOutDate, "yyyy/MM/dd")
             End If
+            strFromTextBox.Dispose()
             strFromTextBox = Nothing
         End If
 
@@ -336,7 +337,6 @@ Module modMyTool
         End If
 
         If strERR <> "" AndAlso Not blnChk_Cancel Then
-            strERR = "商品コードのチェックディジット エラー"
             MessageBox.Show(strERR, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
 

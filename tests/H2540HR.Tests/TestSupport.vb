@@ -31,11 +31,12 @@ Friend Module TestSupport
         End Using
     End Sub
 
-    ''' <summary>プログラムの開始と同じく、共通オブジェクトを作ってからメイン画面を開く。</summary>
-    Friend Function fnc画面起動() As frmH2540HR
+    ''' <summary>プログラムの開始と同じく、共通オブジェクトを作ってからメイン画面を開く。subLoad は画面の Load の後に呼ぶ。</summary>
+    Friend Function fnc画面起動(Optional ByVal subLoad As EventHandler = Nothing) As frmH2540HR
         gobjCommDB = New clsCommDB.mclsCommDB
         mcnnMate = New Oracle.DataAccess.Client.OracleConnection
         Dim frm As New frmH2540HR
+        If subLoad IsNot Nothing Then AddHandler frm.Load, subLoad
         frm.Show()
         Application.DoEvents()
         Return frm

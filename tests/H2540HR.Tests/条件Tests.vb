@@ -258,6 +258,27 @@ Public Class 条件Tests
     End Sub
 
     <Fact>
+    Public Sub 分類が開始終了のときメーカー選択にメーカーの範囲をグループとして渡す()
+        subDB初期化(マスター)
+        Dim frm As frmH2540HR = fnc起動()
+        Try
+            gudt項目Data(5).mintFlag = 1
+            gudt項目Data(5).mintToTxtFlag = 1
+            Dim intGroup() As Integer = Nothing
+            fncモーダル応答(GetType(frm選択共通.mfrm選択共通), Sub(f)
+                                                          With CType(f, frm選択共通.mfrm選択共通)
+                                                              intGroup = {.mintGroup_S, .mintGroup_E}
+                                                          End With
+                                                          fnc部品(Of Button)(f, "戻る").PerformClick()
+                                                      End Sub)
+            frm.btn選択_メーカー.PerformClick()
+            Assert.Equal({CInt(gudt項目Data(8).mlngInitFrom), CInt(gudt項目Data(8).mlngInitTo)}, intGroup)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub クラス選択は選んだクラスで絞り次に開くとチェックが残る()
         subDB初期化(マスター, fnc商品(101, "A", intCD:=1), fnc商品(102, "B", intCD:=2))
         Dim frm As frmH2540HR = fnc起動()
@@ -383,10 +404,18 @@ Public Class 条件Tests
             subタイプ(frm.txtTanto, "2", Keys.Enter)
             Assert.Equal("鈴木", frm.lblTantoNM.Text)
 
-            frm.cboTanto.SelectedIndex = 0
-            frm.cboTanto.GetType().GetMethod("OnSelectionChangeCommitted", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm.cboTanto, New Object() {EventArgs.Empty})
+            ' 一覧を開いて選び閉じると、幅は開く前に戻る
+            Dim intWidth As Integer = frm.cboTanto.Width
+            For Each strEvent As String In {"OnDropDown", "", "OnSelectionChangeCommitted", "OnDropDownClosed"}
+                If strEvent = "" Then
+                    frm.cboTanto.SelectedIndex = 0
+                Else
+                    frm.cboTanto.GetType().GetMethod(strEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm.cboTanto, New Object() {EventArgs.Empty})
+                End If
+            Next
             Assert.Equal("1", frm.txtTanto.Text)
             Assert.Equal("山田", frm.lblTantoNM.Text)
+            Assert.Equal(intWidth, frm.cboTanto.Width)
 
             Dim strList As String = Nothing
             fncモーダル応答(GetType(frmMASTER_GET.mfrmMASTER_GET), Sub(f)
