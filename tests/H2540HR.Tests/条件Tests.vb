@@ -406,13 +406,11 @@ Public Class 条件Tests
 
             ' 一覧を開いて選び閉じると、幅は開く前に戻る
             Dim intWidth As Integer = frm.cboTanto.Width
-            For Each strEvent As String In {"OnDropDown", "", "OnSelectionChangeCommitted", "OnDropDownClosed"}
-                If strEvent = "" Then
-                    frm.cboTanto.SelectedIndex = 0
-                Else
-                    frm.cboTanto.GetType().GetMethod(strEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm.cboTanto, New Object() {EventArgs.Empty})
-                End If
-            Next
+            Dim sub発生 As Action(Of String) = Sub(strEvent) frm.cboTanto.GetType().GetMethod(strEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm.cboTanto, New Object() {EventArgs.Empty})
+            sub発生("OnDropDown")
+            frm.cboTanto.SelectedIndex = 0
+            sub発生("OnSelectionChangeCommitted")
+            sub発生("OnDropDownClosed")
             Assert.Equal("1", frm.txtTanto.Text)
             Assert.Equal("山田", frm.lblTantoNM.Text)
             Assert.Equal(intWidth, frm.cboTanto.Width)
