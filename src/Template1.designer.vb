@@ -579,10 +579,10 @@ Partial Class Template1
         Me.ColumnHeaderCell17.Style = cellstyle17
         Me.ColumnHeaderCell17.TabIndex = 0
         Me.ColumnHeaderCell17.Value = "粗利益"
-        Call Me.InitializeComponentPart2()
-        Call Me.InitializeComponentPart3()
-        Call Me.InitializeComponentPart4()
-        Call Me.InitializeComponentPart5()
+        Call Me.Initialize見出しセル()
+        Call Me.Initialize当週1週セル()
+        Call Me.Initialize2週3週セル()
+        Call Me.Initialize在庫日数セル()
 
     End Sub
 
