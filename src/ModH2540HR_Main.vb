@@ -147,7 +147,7 @@ Public Module ModH2540HR_Main
     End Structure
 
     Public Structure udtCommandData
-        Public mstrConnand As String
+        Public mstrCommand As String
     End Structure
 
     'クラス選択

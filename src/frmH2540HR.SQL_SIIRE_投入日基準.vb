@@ -37,17 +37,17 @@ Partial Public Class frmH2540HR
         Dim strSYOHN_H As String
         Dim strTANTO As String
         Dim strClass As String
-        Dim strJAN1 As String
+        Dim strREPORT As String
         Dim strMaker2 As String
         Dim strSiire2 As String
 
         Dim strSQL As String            ''SQL分
-        Dim strSIIRE_IDO As String      ''[SIRE]・[IDO]のSQL分編集用
+        Dim strSITZM As String      ''[SITZM]のSQL分編集用
 
-        Dim strRtn As String            '関数戻り値
+        Dim strIDOTZ As String            ''[IDOTZ]のSQL分編集用
 
-        strSIIRE_IDO = ""
-        strRtn = ""
+        strSITZM = ""
+        strIDOTZ = ""
 
         intDate0_F = 0
         intDate0_T = 0
@@ -71,7 +71,7 @@ Partial Public Class frmH2540HR
         strSYOHN_H = ""
         strTANTO = ""
         strClass = ""
-        strJAN1 = ""
+        strREPORT = ""
         strMaker2 = ""
         strSiire2 = ""
 
@@ -105,7 +105,7 @@ Partial Public Class frmH2540HR
         strSYOHN_H = gudt検索条件.strSYOHN     '商品条件（SQL編集用）'#4367
         strTANTO = gudt検索条件.strTANTO      '担当者条件（SQL編集用）
         strClass = gudt検索条件.strCLASS
-        strJAN1 = gudt検索条件.strREPORT
+        strREPORT = gudt検索条件.strREPORT
 
         strMaker2 = gudt検索条件.strMAKER2
         strSiire2 = gudt検索条件.strSIIRE2
@@ -242,11 +242,11 @@ Partial Public Class frmH2540HR
         ' The fragments are appended as they are, so each must begin with its own AND and use the
         ' aliases A, syh and bmn. The conditions that tie A to syh and bmn come only from these
         ' fragments; this query writes none.
-        strSQL &= strTENPO & strMAKER & strSIIRE & strKISETU & strBUMON & strHINBAN & strZKUBN & strSYOHN_H & strTANTO & strClass & strJAN1
+        strSQL &= strTENPO & strMAKER & strSIIRE & strKISETU & strBUMON & strHINBAN & strZKUBN & strSYOHN_H & strTANTO & strClass & strREPORT
 
         strSQL &= "  GROUP BY A.TENPO, A.JAN                                        " & vbCrLf
         ' Keeps the SITZM query before strSQL is reused for IDOTZ.
-        strSIIRE_IDO = strSQL
+        strSITZM = strSQL
 
 
         '-------------------------------------------------------------
@@ -362,11 +362,9 @@ Partial Public Class frmH2540HR
         ' interchangeable.
         strSQL &= "    AND    A.KUBN       IN (1, 2, 11, 12, 51)                    " & vbCrLf
 
-        strSQL &= strTENPO & strMAKER & strSIIRE & strKISETU & strBUMON & strHINBAN & strZKUBN & strSYOHN_H & strTANTO & strClass & strJAN1
+        strSQL &= strTENPO & strMAKER & strSIIRE & strKISETU & strBUMON & strHINBAN & strZKUBN & strSYOHN_H & strTANTO & strClass & strREPORT
         strSQL &= "  GROUP BY A.TENPO, A.JAN                                        " & vbCrLf
-        ' Here strRtn holds the IDOTZ query, not the return value. The function returns the
-        ' combined strSQL.
-        strRtn = strSQL
+        strIDOTZ = strSQL
         '-------------------------------------------------------------
 
         strSQL = ""
@@ -392,9 +390,9 @@ Partial Public Class frmH2540HR
         strSQL &= "         , SUM(SIR3_UKEI)                AS  SIR3_UKEI           " & vbCrLf
 
         strSQL &= "  FROM     (                                                     " & vbCrLf
-        strSQL &= strSIIRE_IDO
+        strSQL &= strSITZM
         strSQL &= "UNION ALL                                                        " & vbCrLf
-        strSQL &= strRtn
+        strSQL &= strIDOTZ
         strSQL &= "           )                                                     " & vbCrLf
         strSQL &= "  GROUP BY TENPO, JAN                                            " & vbCrLf
         strSQL &= ")                                                                " & vbCrLf
@@ -416,25 +414,23 @@ Partial Public Class frmH2540HR
         Dim strWCodeH As String
 
         Dim strSQL As String
-        Dim strApple As String
-        Dim nowCD As Integer
-        Dim iPrtW As Integer
+        Dim intJ As Integer
+        Dim intI As Integer
 
         strSQL = ""
-        strApple = ""
         strWCodeF = ""
         strWCodeH = ""
         ' The first pass takes single codes only, so they all land in one IN list no matter where
         ' they sit among the ranges.
-        For iPrtW = 0 To gudt検索条件.strReportCode.Length - 1
-            strWCode = Split(gudt検索条件.strReportCode(iPrtW), ",")
-            For nowCD = 0 To strWCode.Length - 1
+        For intI = 0 To gudt検索条件.strReportCode.Length - 1
+            strWCode = Split(gudt検索条件.strReportCode(intI), ",")
+            For intJ = 0 To strWCode.Length - 1
                 ' Any hyphen marks a range, so a negative code cannot be given as a single value.
                 ' "-5" splits into an empty start, which fails to parse.
-                If InStr(strWCode(nowCD), "-") = 0 Then
+                If InStr(strWCode(intJ), "-") = 0 Then
                     '「-」が存在しない場合
                     If strWCodeF <> "" Then strWCodeF = strWCodeF & ","
-                    strWCodeF = strWCodeF & fncReportCodeValue(strWCode(nowCD))
+                    strWCodeF = strWCodeF & fncReportCodeValue(strWCode(intJ))
                 Else
                     '「-」が存在する場合
                 End If
@@ -442,17 +438,17 @@ Partial Public Class frmH2540HR
         Next
 
 
-        For iPrtW = 0 To gudt検索条件.strReportCode.Length - 1
-            strWCode = Split(gudt検索条件.strReportCode(iPrtW), ",")
-            For nowCD = 0 To strWCode.Length - 1
-                If InStr(strWCode(nowCD), "-") <> 0 Then
+        For intI = 0 To gudt検索条件.strReportCode.Length - 1
+            strWCode = Split(gudt検索条件.strReportCode(intI), ",")
+            For intJ = 0 To strWCode.Length - 1
+                If InStr(strWCode(intJ), "-") <> 0 Then
                     '「-」が存在する場合
                     If strWCodeH <> "" Then strWCodeH = strWCodeH & " OR "
                     ' Only the first two parts are used, so "1-5-9" gives BETWEEN 1 AND 5. An open
                     ' range such as "5-" leaves an empty second part, which fails to parse. A
                     ' reversed range such as "20-10" matches nothing, since BETWEEN needs the
                     ' lower bound first.
-                    strWCodePart = Split(strWCode(nowCD), "-")
+                    strWCodePart = Split(strWCode(intJ), "-")
                     strWCodeH = strWCodeH & "(syh.REPOT BETWEEN " & fncReportCodeValue(strWCodePart(0)) & " AND " & fncReportCodeValue(strWCodePart(1)) & ")"
                 Else
                     '「-」が存在しない場合

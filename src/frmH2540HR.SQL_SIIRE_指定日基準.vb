@@ -64,14 +64,14 @@ Partial Public Class frmH2540HR
         str商品 = ""
         Dim str仕入先 As String
         str仕入先 = ""
-        Dim strJAN As String
-        strJAN = ""
+        Dim str品番 As String
+        str品番 = ""
         Dim str在庫区分 As String
         str在庫区分 = ""
         Dim str担当 As String
         str担当 = ""
-        Dim strID As String
-        strID = ""
+        Dim strクラス As String
+        strクラス = ""
         Dim strメーカー As String
         strメーカー = ""
         Dim strリポート As String
@@ -101,11 +101,11 @@ Partial Public Class frmH2540HR
         str仕入先 = gudt検索条件.strSIIRE
         str季節 = gudt検索条件.strKISETU
         str部門 = gudt検索条件.strBUMON
-        strJAN = gudt検索条件.strHINBAN
+        str品番 = gudt検索条件.strHINBAN
         str在庫区分 = gudt検索条件.strZKUBN
         str商品 = gudt検索条件.strSYOHN
         str担当 = gudt検索条件.strTANTO
-        strID = gudt検索条件.strCLASS
+        strクラス = gudt検索条件.strCLASS
         strリポート = gudt検索条件.strREPORT
         strメーカー2 = gudt検索条件.strMAKER2
         str仕入先2 = gudt検索条件.strSIIRE2
@@ -203,11 +203,11 @@ Partial Public Class frmH2540HR
         strWITH01 &= str仕入先
         strWITH01 &= str季節
         strWITH01 &= str部門
-        strWITH01 &= strJAN
+        strWITH01 &= str品番
         strWITH01 &= str在庫区分
         strWITH01 &= str商品
         strWITH01 &= str担当
-        strWITH01 &= strID
+        strWITH01 &= strクラス
         strWITH01 &= strリポート
         strWITH01 &= "  GROUP BY A.TENPO, A.JAN                                        " & vbCrLf
 
@@ -305,11 +305,11 @@ Partial Public Class frmH2540HR
         strWITH02 &= str仕入先
         strWITH02 &= str季節
         strWITH02 &= str部門
-        strWITH02 &= strJAN
+        strWITH02 &= str品番
         strWITH02 &= str在庫区分
         strWITH02 &= str商品
         strWITH02 &= str担当
-        strWITH02 &= strID
+        strWITH02 &= strクラス
         strWITH02 &= strリポート
         strWITH02 &= "  GROUP BY A.TENPO, A.JAN                                        " & vbCrLf
 

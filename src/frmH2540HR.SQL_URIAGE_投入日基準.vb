@@ -16,10 +16,8 @@ Partial Public Class frmH2540HR
         Dim DATE2_T As Integer = 0
         Dim DATE3_F As Integer = 0
         Dim DATE3_T As Integer = 0
-        Dim SELECT_F As Integer = 0
-        Dim SELECT_T As Integer = 0
-        Dim SIIRE_F As Integer = 0
-        Dim SIIRE_T As Integer = 0
+        Dim intSelect_F As Integer = 0
+        Dim intSelect_T As Integer = 0
 
         Dim strSQL As String = ""
         Dim w_TENPO As String = ""
@@ -36,10 +34,8 @@ Partial Public Class frmH2540HR
         Dim W_REPORT As String = ""
         Dim w_MAKER2 As String = ""
         Dim w_SIIRE2 As String = ""
-        SELECT_F = gudt検索条件.int投入期間_F
-        SELECT_T = gudt検索条件.int投入期間_T
-        SIIRE_F = gudt検索条件.intSelect_F
-        SIIRE_T = gudt検索条件.intSelect_T
+        intSelect_F = gudt検索条件.intSelect_F
+        intSelect_T = gudt検索条件.intSelect_T
         DATE0_F = gudt検索条件.intDate0_F
         DATE0_T = gudt検索条件.intDate0_T
         DATE1_F = gudt検索条件.intDate1_F
@@ -72,21 +68,21 @@ Partial Public Class frmH2540HR
         '''ＴＯＴＡＬ
         strSQL = strSQL & "         , SUM(                                                  " & vbCrLf
         strSQL = strSQL & "             CASE WHEN  A.S_DATE BETWEEN TO_NUMBER(TO_CHAR(TO_DATE(syh.MIN_SSDATE,'YYYYMMDD') + " & DATE0_F & ", 'YYYYMMDD'), '99999999')" & vbCrLf
-        strSQL = strSQL & "                                     AND " & SIIRE_T & vbCrLf
+        strSQL = strSQL & "                                     AND " & intSelect_T & vbCrLf
         strSQL = strSQL & "                THEN  NVL(A.KOSU,0)                              " & vbCrLf
         strSQL = strSQL & "                ELSE  0                                          " & vbCrLf
         strSQL = strSQL & "             END                                                 " & vbCrLf
         strSQL = strSQL & "           )                             AS  URI0_KOSU           " & vbCrLf
         strSQL = strSQL & "         , SUM(                                                  " & vbCrLf
         strSQL = strSQL & "             CASE WHEN  A.S_DATE BETWEEN TO_NUMBER(TO_CHAR(TO_DATE(syh.MIN_SSDATE,'YYYYMMDD') + " & DATE0_F & ", 'YYYYMMDD'), '99999999')" & vbCrLf
-        strSQL = strSQL & "                                     AND " & SIIRE_T & vbCrLf
+        strSQL = strSQL & "                                     AND " & intSelect_T & vbCrLf
         strSQL = strSQL & "                THEN  NVL(A.DKEI,0)                              " & vbCrLf
         strSQL = strSQL & "                ELSE  0                                          " & vbCrLf
         strSQL = strSQL & "             END                                                 " & vbCrLf
         strSQL = strSQL & "           )                             AS  URI0_DKEI           " & vbCrLf
         strSQL = strSQL & "         , SUM(                                                  " & vbCrLf
         strSQL = strSQL & "             CASE WHEN  A.S_DATE BETWEEN TO_NUMBER(TO_CHAR(TO_DATE(syh.MIN_SSDATE,'YYYYMMDD') + " & DATE0_F & ", 'YYYYMMDD'), '99999999')" & vbCrLf
-        strSQL = strSQL & "                                     AND " & SIIRE_T & vbCrLf
+        strSQL = strSQL & "                                     AND " & intSelect_T & vbCrLf
         strSQL = strSQL & "                THEN  NVL(A.URKEI,0)                             " & vbCrLf
         strSQL = strSQL & "                ELSE  0                                          " & vbCrLf
         strSQL = strSQL & "             END                                                 " & vbCrLf
@@ -160,21 +156,21 @@ Partial Public Class frmH2540HR
 
         strSQL = strSQL & "         , SUM(                                                  " & vbCrLf
         strSQL = strSQL & "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE" & vbCrLf
-        strSQL = strSQL & "                                     AND " & SIIRE_T & vbCrLf
+        strSQL = strSQL & "                                     AND " & intSelect_T & vbCrLf
         strSQL = strSQL & "                THEN  NVL(A.KOSU,0)                              " & vbCrLf
         strSQL = strSQL & "                ELSE  0                                          " & vbCrLf
         strSQL = strSQL & "             END                                                 " & vbCrLf
         strSQL = strSQL & "           )                             AS  URI90_KOSU          " & vbCrLf
         strSQL = strSQL & "         , SUM(                                                  " & vbCrLf
         strSQL = strSQL & "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE" & vbCrLf
-        strSQL = strSQL & "                                     AND " & SIIRE_T & vbCrLf
+        strSQL = strSQL & "                                     AND " & intSelect_T & vbCrLf
         strSQL = strSQL & "                THEN  NVL(A.DKEI,0)                              " & vbCrLf
         strSQL = strSQL & "                ELSE  0                                          " & vbCrLf
         strSQL = strSQL & "             END                                                 " & vbCrLf
         strSQL = strSQL & "           )                             AS  URI90_DKEI          " & vbCrLf
         strSQL = strSQL & "         , SUM(                                                  " & vbCrLf
         strSQL = strSQL & "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE" & vbCrLf
-        strSQL = strSQL & "                                     AND " & SIIRE_T & vbCrLf
+        strSQL = strSQL & "                                     AND " & intSelect_T & vbCrLf
         strSQL = strSQL & "                THEN  NVL(A.URKEI,0)                             " & vbCrLf
         strSQL = strSQL & "                ELSE  0                                          " & vbCrLf
         strSQL = strSQL & "             END                                                 " & vbCrLf
@@ -255,7 +251,7 @@ Partial Public Class frmH2540HR
 
         strSQL = strSQL & "  WHERE                                                          " & vbCrLf
         strSQL = strSQL & "           A.KAISYA     =   " & gintIni会社 & vbCrLf
-        strSQL = strSQL & "    AND    A.S_DATE     BETWEEN " & SIIRE_F & " AND " & SIIRE_T & vbCrLf
+        strSQL = strSQL & "    AND    A.S_DATE     BETWEEN " & intSelect_F & " AND " & intSelect_T & vbCrLf
         strSQL = strSQL & "    AND    A.DELDATE    =   0                                    " & vbCrLf
         strSQL = strSQL & "    AND    A.KUBN       IN(1, 11, 2, 12)                         " & vbCrLf
 

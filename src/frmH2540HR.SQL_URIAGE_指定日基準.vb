@@ -63,25 +63,23 @@ Partial Public Class frmH2540HR
     ''' </summary>
     Private Function fncSQL_URIAGE_指定日基準() As String
 
-        Dim intTOUGEKIKAN_F As Integer = 0      '投入期間のFROM,TO　日付
-        Dim intTOUGEKIKAN_T As Integer = 0
         Dim int売上期間_F As Integer = 0        '売上期間　日付
         Dim int売上期間_T As Integer = 0
-        Dim int売上期間Ff_F As Integer = 0      '〃Ｆ区切り日付（売上期間０の期間）
-        Dim int売上期間Ff_T As Integer = 0
-        Dim int売上期間F0_F As Integer = 0      '〃Ｆ区切り日付（売上期間１の期間）
-        Dim int売上期間F0_T As Integer = 0
-        Dim int売上期間F1_F As Integer = 0      '〃Ｆ区切り日付（売上期間２の期間）
-        Dim int売上期間F1_T As Integer = 0
-        Dim int売上期間F2_F As Integer = 0      '〃Ｆ区切り日付（売上期間３の期間）
-        Dim int売上期間F2_T As Integer = 0
+        Dim int売上期間0_F As Integer = 0      '〃Ｆ区切り日付（売上期間０の期間）
+        Dim int売上期間0_T As Integer = 0
+        Dim int売上期間1_F As Integer = 0      '〃Ｆ区切り日付（売上期間１の期間）
+        Dim int売上期間1_T As Integer = 0
+        Dim int売上期間2_F As Integer = 0      '〃Ｆ区切り日付（売上期間２の期間）
+        Dim int売上期間2_T As Integer = 0
+        Dim int売上期間3_F As Integer = 0      '〃Ｆ区切り日付（売上期間３の期間）
+        Dim int売上期間3_T As Integer = 0
         Dim str店舗CD As String = ""            '抽出対象範囲（店舗）　
         Dim strメーカーCD As String = ""        '　（メーカー）
         Dim str仕入先CD As String = ""          '　（仕入先）
         Dim str季節 As String = ""              '　（季節）
         Dim str部門CD As String = ""            '　（部門）
         Dim str品番CD As String = ""            '　（品番）
-        Dim str品種CD As String = ""            '　（品種）
+        Dim str在庫区分 As String = ""            '　（在庫区分）
         Dim str商品CD As String = ""            '　（商品）
         Dim str担当者CD As String = ""          '　（担当者）
         Dim strCLASS As String = ""             '　（クラス）
@@ -94,18 +92,16 @@ Partial Public Class frmH2540HR
 
         '指定された日付を取得　ＦＲＯＭ　ＴＯ
         With gudt検索条件
-            intTOUGEKIKAN_F = .int投入期間_F
-            intTOUGEKIKAN_T = .int投入期間_T
             int売上期間_F = .intSelect_F
             int売上期間_T = .intSelect_T
-            int売上期間Ff_F = .intDate0_F
-            int売上期間Ff_T = .intDate0_T
-            int売上期間F0_F = .intDate1_F
-            int売上期間F0_T = .intDate1_T
-            int売上期間F1_F = .intDate2_F
-            int売上期間F1_T = .intDate2_T
-            int売上期間F2_F = .intDate3_F
-            int売上期間F2_T = .intDate3_T
+            int売上期間0_F = .intDate0_F
+            int売上期間0_T = .intDate0_T
+            int売上期間1_F = .intDate1_F
+            int売上期間1_T = .intDate1_T
+            int売上期間2_F = .intDate2_F
+            int売上期間2_T = .intDate2_T
+            int売上期間3_F = .intDate3_F
+            int売上期間3_T = .intDate3_T
 
             '抽出対象範囲取得（ユーザインターフェースから）
             str店舗CD = .strTENPO
@@ -114,7 +110,7 @@ Partial Public Class frmH2540HR
             str季節 = .strKISETU
             str部門CD = .strBUMON
             str品番CD = .strHINBAN
-            str品種CD = .strZKUBN
+            str在庫区分 = .strZKUBN
             str商品CD = .strSYOHN
             str担当者CD = .strTANTO
             strCLASS = .strCLASS
@@ -135,21 +131,21 @@ Partial Public Class frmH2540HR
         '2----------------------------------売上数 0
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間Ff_F & " AND  " & int売上期間Ff_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間0_F & " AND  " & int売上期間0_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.KOSU,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI0_KOSU           " & vbCrLf                '売上数　０期間
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間Ff_F & " AND  " & int売上期間Ff_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間0_F & " AND  " & int売上期間0_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.DKEI,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI0_DKEI           " & vbCrLf                'データ件数　０期間
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間Ff_F & " AND  " & int売上期間Ff_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間0_F & " AND  " & int売上期間0_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.URKEI,0)                             " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
@@ -157,21 +153,21 @@ Partial Public Class frmH2540HR
         '2----------------------------------売上数 1
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間F0_F & " AND  " & int売上期間F0_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間1_F & " AND  " & int売上期間1_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.KOSU,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI1_KOSU           " & vbCrLf                '売上数　１期間
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間F0_F & " AND  " & int売上期間F0_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間1_F & " AND  " & int売上期間1_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.DKEI,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI1_DKEI           " & vbCrLf                'データ件数　１期間
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間F0_F & " AND  " & int売上期間F0_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間1_F & " AND  " & int売上期間1_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.URKEI,0)                             " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
@@ -179,21 +175,21 @@ Partial Public Class frmH2540HR
         '2----------------------------------売上数 2
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間F1_F & " AND  " & int売上期間F1_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間2_F & " AND  " & int売上期間2_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.KOSU,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI2_KOSU           " & vbCrLf                '売上数　２期間
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間F1_F & " AND  " & int売上期間F1_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間2_F & " AND  " & int売上期間2_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.DKEI,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI2_DKEI           " & vbCrLf                'データ件数　２期間
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間F1_F & " AND  " & int売上期間F1_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間2_F & " AND  " & int売上期間2_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.URKEI,0)                             " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
@@ -201,97 +197,97 @@ Partial Public Class frmH2540HR
         '2----------------------------------売上数 3
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間F2_F & " AND  " & int売上期間F2_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間3_F & " AND  " & int売上期間3_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.KOSU,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI3_KOSU           " & vbCrLf                '売上数　３期間
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間F2_F & " AND  " & int売上期間F2_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間3_F & " AND  " & int売上期間3_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.DKEI,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI3_DKEI           " & vbCrLf                'データ件数　３期間
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE >= syh.MIN_SSDATE  AND              " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間F2_F & " AND  " & int売上期間F2_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "                        A.S_DATE BETWEEN " & int売上期間3_F & " AND  " & int売上期間3_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.URKEI,0)                             " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI3_UKEI           " & vbCrLf                '売上額　３期間
         '2----------------------------------売上数 累計（０期間末まで）
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間Ff_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間0_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.KOSU,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI90_KOSU          " & vbCrLf                '売上数　累計０期間末まで
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間Ff_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間0_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.DKEI,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI90_DKEI          " & vbCrLf                'データ件数　累計０期間末まで
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間Ff_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間0_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.URKEI,0)                             " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI90_UKEI          " & vbCrLf                '売上額　累計０期間末まで
         '2----------------------------------売上数 累計（１期間末まで）
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間F0_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間1_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.KOSU,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI91_KOSU          " & vbCrLf                '売上数　累計１期間末まで
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間F0_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間1_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.DKEI,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI91_DKEI          " & vbCrLf                'データ件数　累計１期間末まで
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間F0_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間1_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.URKEI,0)                             " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI91_UKEI          " & vbCrLf                '売上額　累計１期間末まで
         '2----------------------------------売上数 累計（２期間末まで）
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間F1_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間2_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.KOSU,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI92_KOSU          " & vbCrLf                '売上数　累計２期間末まで
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間F1_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間2_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.DKEI,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI92_DKEI          " & vbCrLf                'データ件数　累計２期間末まで
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間F1_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間2_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.URKEI,0)                             " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI92_UKEI          " & vbCrLf                '売上額　累計２期間末まで
         '2----------------------------------売上数 累計（３期間末まで）
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間F2_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間3_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.KOSU,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI93_KOSU          " & vbCrLf                '売上数　累計３期間末まで
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間F2_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間3_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.DKEI,0)                              " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "           )                             AS  URI93_DKEI          " & vbCrLf                'データ件数　累計３期間末まで
         fncSQL_URIAGE_指定日基準 &= "         , SUM(                                                  " & vbCrLf
-        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間F2_T & vbCrLf
+        fncSQL_URIAGE_指定日基準 &= "             CASE WHEN  A.S_DATE BETWEEN syh.MIN_SSDATE AND          " & int売上期間3_T & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                THEN  NVL(A.URKEI,0)                             " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "                ELSE  0                                          " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "             END                                                 " & vbCrLf
@@ -308,7 +304,7 @@ Partial Public Class frmH2540HR
         fncSQL_URIAGE_指定日基準 &= "    AND    A.DELDATE    =   0                                    " & vbCrLf
         fncSQL_URIAGE_指定日基準 &= "    AND    A.KUBN       IN(1, 11, 2, 12)                         " & vbCrLf
 
-        fncSQL_URIAGE_指定日基準 &= str店舗CD & strメーカーCD & str仕入先CD & str季節 & str部門CD & str品番CD & str品種CD & str商品CD & str担当者CD & strCLASS & strREPORT
+        fncSQL_URIAGE_指定日基準 &= str店舗CD & strメーカーCD & str仕入先CD & str季節 & str部門CD & str品番CD & str在庫区分 & str商品CD & str担当者CD & strCLASS & strREPORT
 
         '2-----------------GROUP BY
         fncSQL_URIAGE_指定日基準 &= "  GROUP BY A.TENPO, A.JAN                                        " & vbCrLf

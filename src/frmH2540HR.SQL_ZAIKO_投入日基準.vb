@@ -17,7 +17,7 @@ Partial Public Class frmH2540HR
     ''' <remarks></remarks>
     Private Function fncSQL_ZAIKO_投入日基準() As String
         ' Returns one parenthesised query with a row per TENPO and JAN and four stock snapshots.
-        ' ZAI0 is the stock at iSagakuDt_T, and ZAI1 to ZAI3 are the stock iDate1_T, iDate2_T and
+        ' ZAI0 is the stock at iSelect_T, and ZAI1 to ZAI3 are the stock iDate1_T, iDate2_T and
         ' iDate3_T days after each product's own MIN_SSDATE. Each snapshot is the latest TANRI
         ' count stock from ZAITZ, plus SITZM and IDOTZ totals, minus URTZM totals after that
         ' count.
@@ -25,8 +25,8 @@ Partial Public Class frmH2540HR
         Dim i投入期間_F As Integer
         Dim i投入期間_T As Integer
 
-        Dim iSagakuDt_F As Integer
-        Dim iSagakuDt_T As Integer
+        Dim iSelect_F As Integer
+        Dim iSelect_T As Integer
 
         Dim iDate0_F As Integer
         Dim iDate0_T As Integer
@@ -58,7 +58,7 @@ Partial Public Class frmH2540HR
         sView_from = ""
 
         i投入期間_F = 0 : i投入期間_T = 0
-        iSagakuDt_F = 0 : iSagakuDt_T = 0
+        iSelect_F = 0 : iSelect_T = 0
 
         iDate0_F = 0 : iDate0_T = 0
         iDate1_F = 0 : iDate1_T = 0
@@ -78,8 +78,8 @@ Partial Public Class frmH2540HR
         i投入期間_F = gudt検索条件.int投入期間_F
         i投入期間_T = gudt検索条件.int投入期間_T
 
-        iSagakuDt_F = gudt検索条件.intSelect_F
-        iSagakuDt_T = gudt検索条件.intSelect_T
+        iSelect_F = gudt検索条件.intSelect_F
+        iSelect_T = gudt検索条件.intSelect_T
 
         iDate0_F = gudt検索条件.intDate0_F : iDate0_T = gudt検索条件.intDate0_T
         iDate1_F = gudt検索条件.intDate1_F : iDate1_T = gudt検索条件.intDate1_T
@@ -237,10 +237,10 @@ Partial Public Class frmH2540HR
         End If
         str共通ヘッダー = str共通ヘッダー & "              WHERE    A.KAISYA  =  " & gintIni会社 & vbCrLf
 
-        ' Movements must also fall inside iSagakuDt_F to iSagakuDt_T. Anything after TAN_DATE but
-        ' before iSagakuDt_F is dropped, and so is anything after iSagakuDt_T, even when %DATE2%
+        ' Movements must also fall inside iSelect_F to iSelect_T. Anything after TAN_DATE but
+        ' before iSelect_F is dropped, and so is anything after iSelect_T, even when %DATE2%
         ' is later.
-        str共通ヘッダー = str共通ヘッダー & "                AND    A.S_DATE     BETWEEN " & iSagakuDt_F & " AND " & iSagakuDt_T & vbCrLf
+        str共通ヘッダー = str共通ヘッダー & "                AND    A.S_DATE     BETWEEN " & iSelect_F & " AND " & iSelect_T & vbCrLf
 
         str共通ヘッダー = str共通ヘッダー & "                AND    A.TENPO   =  tnr.TENPO                                     " & vbCrLf
         str共通ヘッダー = str共通ヘッダー & "                AND    A.JAN     =  tnr.JAN                                       " & vbCrLf
@@ -280,7 +280,7 @@ Partial Public Class frmH2540HR
             str共通ヘッダー = str共通ヘッダー & "                 , BUMON bmn                                                  " & vbCrLf
         End If
         str共通ヘッダー = str共通ヘッダー & "              WHERE    A.KAISYA  =  " & gintIni会社 & vbCrLf
-        str共通ヘッダー = str共通ヘッダー & "                AND    A.S_DATE     BETWEEN " & iSagakuDt_F & " AND " & iSagakuDt_T & vbCrLf
+        str共通ヘッダー = str共通ヘッダー & "                AND    A.S_DATE     BETWEEN " & iSelect_F & " AND " & iSelect_T & vbCrLf
         str共通ヘッダー = str共通ヘッダー & "                AND    A.TENPO   =  tnr.TENPO                                     " & vbCrLf
         str共通ヘッダー = str共通ヘッダー & "                AND    A.JAN     =  tnr.JAN                                       " & vbCrLf
         str共通ヘッダー = str共通ヘッダー & "                AND    A.S_DATE  >  tnr.TAN_DATE                                  " & vbCrLf
@@ -312,7 +312,7 @@ Partial Public Class frmH2540HR
             str共通ヘッダー = str共通ヘッダー & "                 , BUMON bmn                                                  " & vbCrLf
         End If
         str共通ヘッダー = str共通ヘッダー & "              WHERE    A.KAISYA  =  " & gintIni会社 & vbCrLf
-        str共通ヘッダー = str共通ヘッダー & "                AND    A.S_DATE     BETWEEN " & iSagakuDt_F & " AND " & iSagakuDt_T & vbCrLf
+        str共通ヘッダー = str共通ヘッダー & "                AND    A.S_DATE     BETWEEN " & iSelect_F & " AND " & iSelect_T & vbCrLf
         str共通ヘッダー = str共通ヘッダー & "                AND    A.TENPO   =  tnr.TENPO                                     " & vbCrLf
         str共通ヘッダー = str共通ヘッダー & "                AND    A.JAN     =  tnr.JAN                                       " & vbCrLf
         str共通ヘッダー = str共通ヘッダー & "                AND    A.S_DATE  >  tnr.TAN_DATE                                  " & vbCrLf
@@ -377,9 +377,9 @@ Partial Public Class frmH2540HR
         str共通ヘッダー = str共通ヘッダー & "         , 0                             AS  ZAI3_DKEI           " & vbCrLf
         str共通ヘッダー = str共通ヘッダー & "         , 0                             AS  ZAI3_UKEI           " & vbCrLf
         str共通ヘッダー = str共通ヘッダー & "  FROM     (                                                     " & vbCrLf
-        ' ZAI0 uses the fixed end date iSagakuDt_T for both placeholders, so it is the same date
+        ' ZAI0 uses the fixed end date iSelect_T for both placeholders, so it is the same date
         ' for every product.
-        str共通ヘッダー = str共通ヘッダー & Replace(Replace(sView_from, "%DATE1%", iSagakuDt_T.ToString), "%DATE2%", iSagakuDt_T.ToString)
+        str共通ヘッダー = str共通ヘッダー & Replace(Replace(sView_from, "%DATE1%", iSelect_T.ToString), "%DATE2%", iSelect_T.ToString)
         str共通ヘッダー = str共通ヘッダー & "           ) tmp0                                                " & vbCrLf
         str共通ヘッダー = str共通ヘッダー & "UNION ALL                                                        " & vbCrLf
         str共通ヘッダー = str共通ヘッダー & "SELECT                                                           " & vbCrLf

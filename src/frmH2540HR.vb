@@ -79,7 +79,7 @@ Partial Public Class frmH2540HR
     Private mstrCommand As String                   'Command定義保持用
     Private mstrCd As String
     Private mstrNm As String
-    Private mintHeaderBackColor As Color
+    Private mcolHeaderBackColor As Color
 
     '----------------------------------------------------------------
     '   このプロジェクトのメイン処理

@@ -138,12 +138,12 @@ Partial Public Class frmH2540HR
         '  クラス詳細 編集
         '★★★☆★★★☆★★★☆★★★☆★★★☆★★★☆★★★☆★★★☆★★★☆★★★☆★★★☆★★★☆★★★☆
 
-        For Each mColumnHeaderCell As GrapeCity.Win.MultiRow.ColumnHeaderCell In Me.mrsMEISAI.ColumnHeaders(0).Cells
+        For Each objHeaderCell As GrapeCity.Win.MultiRow.ColumnHeaderCell In Me.mrsMEISAI.ColumnHeaders(0).Cells
             ' Each sortable column starts in ascending order. Dictionary.Add throws if two
             ' header cells share a SortCellName. mMEISAI_Order must already exist before Load
             ' runs.
-            If mColumnHeaderCell IsNot Nothing AndAlso (Not String.IsNullOrEmpty(mColumnHeaderCell.SortCellName)) Then
-                Me.mMEISAI_Order.Add(mColumnHeaderCell.SortCellName, "ASC")
+            If objHeaderCell IsNot Nothing AndAlso (Not String.IsNullOrEmpty(objHeaderCell.SortCellName)) Then
+                Me.mMEISAI_Order.Add(objHeaderCell.SortCellName, "ASC")
             End If
         Next
 
@@ -196,9 +196,9 @@ Partial Public Class frmH2540HR
     End Sub
 
     Private Sub subFkey_Function()
-        Dim mintControlIndex As Integer
-        For mintControlIndex = 1 To 24
-            CntFP.mcntFPintF_FUNC(mintControlIndex) = mblnFkeyUse(mintControlIndex)
+        Dim intFkeyNo As Integer
+        For intFkeyNo = 1 To 24
+            CntFP.mcntFPintF_FUNC(intFkeyNo) = mblnFkeyUse(intFkeyNo)
         Next
         CntFP.cntsubFP_Disp(1)
     End Sub
@@ -643,7 +643,7 @@ Partial Public Class frmH2540HR
         CntFP.cntsubFP_Disp(5)
     End Sub
 
-    Private Sub HeddaControl_GotFocus_2(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbn_指定日.GotFocus, rbn_投入日.GotFocus
+    Private Sub rbn出力基準_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbn_指定日.GotFocus, rbn_投入日.GotFocus
         If gblnFlgGuidMsg残す Then
             gblnFlgGuidMsg残す = False
             Exit Sub
@@ -676,7 +676,7 @@ Partial Public Class frmH2540HR
         End If
     End Sub
 
-    Private Sub HeddaControl_GotFocus_3(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbn_品番.GotFocus, rbn_SKU.GotFocus
+    Private Sub rbn出力単位_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbn_品番.GotFocus, rbn_SKU.GotFocus
         If gblnFlgGuidMsg残す Then
             gblnFlgGuidMsg残す = False
             Exit Sub
@@ -686,7 +686,7 @@ Partial Public Class frmH2540HR
         CntFP.cntsubFP_Disp(5)
     End Sub
 
-    Private Sub rbn_商品コード_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles rbn_SKU.KeyDown
+    Private Sub rbn_SKU_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles rbn_SKU.KeyDown
         If e.KeyCode = Keys.Enter Then
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
         End If

@@ -32,8 +32,8 @@ Partial Public Class frmH2540HR
         Dim strSQL_BAIHN As String = ""
         Dim strSQL As String = ""
 
-        Dim strBAR1 As String = ""
-        Dim strBAR2 As String = ""
+        Dim strCLASS As String = ""
+        Dim strHINBAN2 As String = ""
         Dim strTantoList As String
         Dim strMAKER2 As String
         Dim strSIIRE2 As String
@@ -58,8 +58,8 @@ Partial Public Class frmH2540HR
 
         strTantoList = gudt検索条件.strTANTO
 
-        strBAR1 = gudt検索条件.strCLASS
-        strBAR2 = gudt検索条件.strHINBAN2
+        strCLASS = gudt検索条件.strCLASS
+        strHINBAN2 = gudt検索条件.strHINBAN2
 
         ''一時テーブル用SQL文作成
 
@@ -112,8 +112,8 @@ Partial Public Class frmH2540HR
         strSQL = strSQL & strMAKER2
         strSQL = strSQL & strSIIRE2
         strSQL = strSQL & strTantoList
-        strSQL = strSQL & strBAR1
-        strSQL = strSQL & strBAR2
+        strSQL = strSQL & strCLASS
+        strSQL = strSQL & strHINBAN2
         strSQL = strSQL & "   AND SYH.KAISYA = TARGET.KAISYA                                " & vbCrLf
         strSQL = strSQL & "   AND SYH.TENPO = TARGET.TENPO                                  " & vbCrLf
         strSQL = strSQL & "   AND SYH.CD = TARGET.CD                                        " & vbCrLf
@@ -574,10 +574,10 @@ Partial Public Class frmH2540HR
                 ' up to intSelect_T inclusive, so its day count is worked out per row. Example:
                 ' first stock on the 1st, intDate0_F = 21 and intSelect_T on the 30th gives a
                 ' start on the 22nd and 8 + 1 = 9 days.
-                Dim iTonyubi As Date = CDate(Format(CInt(rdrTarget("MIN_SSDATE")), "0000/00/00")).AddDays(gudt検索条件.intDate0_F)
-                Dim iToday As Date = CDate(Format(gudt検索条件.intSelect_T, "0000/00/00"))
-                Dim iSpan As TimeSpan = iToday.Subtract(iTonyubi)
-                iWeek0日数 = iSpan.Days + 1
+                Dim dteWeek0開始日 As Date = CDate(Format(CInt(rdrTarget("MIN_SSDATE")), "0000/00/00")).AddDays(gudt検索条件.intDate0_F)
+                Dim dteSelect_T As Date = CDate(Format(gudt検索条件.intSelect_T, "0000/00/00"))
+                Dim td As TimeSpan = dteSelect_T.Subtract(dteWeek0開始日)
+                iWeek0日数 = td.Days + 1
             End If
 
             ' Each period passes its own stock, sales and day count, so a changed day count
@@ -655,7 +655,7 @@ Partial Public Class frmH2540HR
             drwNew("URIAGE_KINGAKU") = CDec(rdrTarget("URI90_UKEI"))
             ' When command argument 1 is "1", gross profit is forced to 0. Otherwise it is sales
             ' amount minus cost amount, for example 12000 − 7500 = 4500.
-            If gudtCommandData(1).mstrConnand.Trim = "1" Then
+            If gudtCommandData(1).mstrCommand.Trim = "1" Then
                 drwNew("ARARIEKI") = 0
             Else
                 drwNew("ARARIEKI") = CDec(rdrTarget("URI90_UKEI")) - CDec(rdrTarget("URI90_DKEI"))

@@ -168,7 +168,7 @@ Partial Public Class frmH2540HR
                 ASCDESC = " " & ASCDESC & " "
 
                 For Each cel In (CType(mrsMEISAI.ColumnHeaders(0), Section)).Cells
-                    cel.Style.BackColor = mintHeaderBackColor
+                    cel.Style.BackColor = mcolHeaderBackColor
                 Next
 
                 mrsMEISAI.DataSource = Nothing

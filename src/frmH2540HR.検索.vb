@@ -213,10 +213,10 @@ Partial Public Class frmH2540HR
 
             ' The first header cell's colour becomes the normal colour for every header cell. The
             ' search restores it from this field.
-            mintHeaderBackColor = .ColumnHeaders(0).Cells(0).Style.BackColor
+            mcolHeaderBackColor = .ColumnHeaders(0).Cells(0).Style.BackColor
 
             For Each c As Cell In Me.mrsMEISAI.ColumnHeaders(0).Cells
-                c.Style.BackColor = mintHeaderBackColor
+                c.Style.BackColor = mcolHeaderBackColor
             Next
 
 
@@ -235,8 +235,8 @@ Partial Public Class frmH2540HR
 
         Dim strErrMsg As String = ""
         Dim i_IrF As Integer = 0
-        Dim i_Tensu_F As Integer = 0
-        Dim i_Tensu_T As Integer = 0
+        Dim intSelect_F As Integer = 0
+        Dim intSelect_T As Integer = 0
         Dim i_IrF0 As Integer = 0
         Dim i_IrF1 As Integer = 0
         Dim i_IrF2 As Integer = 0
@@ -333,8 +333,8 @@ Partial Public Class frmH2540HR
 
             End If
 
-            i_Tensu_F = gudt検索条件.int投入期間_F
-            i_Tensu_T = gudt検索条件.int指定日
+            intSelect_F = gudt検索条件.int投入期間_F
+            intSelect_T = gudt検索条件.int指定日
 
             ' Under the introduction-date base these are day offsets from introduction, not
             ' yyyyMMdd dates. Week k of the four covers (start week-1+k)*7 to +6. Example: start
@@ -352,8 +352,8 @@ Partial Public Class frmH2540HR
 
         If gudt検索条件.bln指定日基準 = True Then
 
-            i_Tensu_F = gudt検索条件.int投入期間_F
-            i_Tensu_T = gudt検索条件.int指定日
+            intSelect_F = gudt検索条件.int投入期間_F
+            intSelect_T = gudt検索条件.int指定日
 
             ' Under the designated-date base, the newest range ends on the designated date itself.
             ' Its start is the first day of the week containing that date, taken from the fiscal
@@ -396,8 +396,8 @@ Partial Public Class frmH2540HR
         End If
 
         'SELECT句　今週と前週の日付
-        gudt検索条件.intSelect_F = i_Tensu_F
-        gudt検索条件.intSelect_T = i_Tensu_T
+        gudt検索条件.intSelect_F = intSelect_F
+        gudt検索条件.intSelect_T = intSelect_T
         ' intDate0 always takes the newest range and intDate3 the oldest, under both bases.
         gudt検索条件.intDate0_F = i_IrF3
         gudt検索条件.intDate0_T = i_IrT3
@@ -523,7 +523,7 @@ Partial Public Class frmH2540HR
         ' order is reset to ascending.
         For Each c As ColumnHeaderCell In Me.mrsMEISAI.ColumnHeaders(0).Cells
             If c IsNot Nothing AndAlso Not String.IsNullOrEmpty(c.SortCellName) Then
-                c.Style.BackColor = mintHeaderBackColor
+                c.Style.BackColor = mcolHeaderBackColor
                 mMEISAI_Order(c.SortCellName) = "ASC"
             End If
         Next

@@ -28,11 +28,11 @@ Partial Public Class frmH2540HR
         ' Extra entries are ignored, and slots with no matching entry keep their previous text.
         For intI = 0 To strData.GetUpperBound(0)
             Select Case intI
-                Case 0 : gudtCommandData(1).mstrConnand = strData(0) '項目1
-                Case 1 : gudtCommandData(2).mstrConnand = strData(1) '項目2
-                Case 2 : gudtCommandData(3).mstrConnand = strData(2) '項目3
-                Case 3 : gudtCommandData(4).mstrConnand = strData(3) '項目4
-                Case 4 : gudtCommandData(5).mstrConnand = strData(4) '項目5
+                Case 0 : gudtCommandData(1).mstrCommand = strData(0) '項目1
+                Case 1 : gudtCommandData(2).mstrCommand = strData(1) '項目2
+                Case 2 : gudtCommandData(3).mstrCommand = strData(2) '項目3
+                Case 3 : gudtCommandData(4).mstrCommand = strData(3) '項目4
+                Case 4 : gudtCommandData(5).mstrCommand = strData(4) '項目5
             End Select
         Next
     End Sub

@@ -194,14 +194,14 @@ Public Class mFrm仕入先品番選択
     ''' 商品マスタに存在するかを確認します
     ''' </summary>
     Private Function ExistsSyohn(ByVal siire As Integer, ByVal hinban As String) As Boolean
-        Dim mstrSQL As String
+        Dim strSQL As String
         Dim result As Boolean
 
-        mstrSQL = "select 1 from syohn where kaisya=:kaisya and siire=:siire and hinban=:hinban and deldate=0"
+        strSQL = "select 1 from syohn where kaisya=:kaisya and siire=:siire and hinban=:hinban and deldate=0"
 
         Try
             Using myCMD As Oracle.DataAccess.Client.OracleCommand = mcnnMate.CreateCommand
-                myCMD.CommandText = mstrSQL
+                myCMD.CommandText = strSQL
                 myCMD.BindByName = True
                 myCMD.Parameters.Add("kaisya", CObj(gintIni会社))
                 myCMD.Parameters.Add("siire", CObj(siire))
@@ -216,7 +216,7 @@ Public Class mFrm仕入先品番選択
         Catch ex As Exception
             ' On any error the failure is only logged and the result stays False, so Append
             ' reports that the product does not exist.
-            gobjCommDB.psbログ出力ERR(gstrPGMID, mstrSQL, Nothing)
+            gobjCommDB.psbログ出力ERR(gstrPGMID, strSQL, Nothing)
         End Try
 
         Return result

@@ -92,8 +92,8 @@ Public Class mFrm店舗選択
     End Class
 
 #Region "   Field   "
-    Private _groupList2 As BindingList(Of GroupVm)
-    Private _tenpoList2 As BindingList(Of TenpoVm)
+    Private _groupList As BindingList(Of GroupVm)
+    Private _tenpoList As BindingList(Of TenpoVm)
     Private _selectedData As IEnumerable(Of Tenpo)
     Private _zaikoSelectedData As IEnumerable(Of Tenpo)
     Private _inputTenpo As IEnumerable(Of Tenpo)
@@ -197,11 +197,11 @@ Public Class mFrm店舗選択
         Next
 
         ' The store grid starts empty. SetTenpoListFilter fills it from the ticked groups.
-        Me._groupList2 = New BindingList(Of GroupVm)(groupList)
-        Me._tenpoList2 = New BindingList(Of TenpoVm)()
+        Me._groupList = New BindingList(Of GroupVm)(groupList)
+        Me._tenpoList = New BindingList(Of TenpoVm)()
 
-        Me.dgvGRUP.DataSource = Me._groupList2
-        Me.dgvTENPO.DataSource = Me._tenpoList2
+        Me.dgvGRUP.DataSource = Me._groupList
+        Me.dgvTENPO.DataSource = Me._tenpoList
 
         Me.SetTenpoListFilter()
 
@@ -232,9 +232,9 @@ Public Class mFrm店舗選択
         ' The list is rebuilt from the stores of ticked groups, ordered by store code. Stores of
         ' unticked groups drop out of the grid but keep their flags. They are not returned by
         ' Selected, and they reappear ticked if their group is ticked again.
-        Me._tenpoList2.Clear()
-        For Each it In Me._groupList2.Where(Function(g) g.Selected).SelectMany(Function(g) g.Tenpos).OrderBy(Function(m) m.Cd)
-            Me._tenpoList2.Add(it)
+        Me._tenpoList.Clear()
+        For Each it In Me._groupList.Where(Function(g) g.Selected).SelectMany(Function(g) g.Tenpos).OrderBy(Function(m) m.Cd)
+            Me._tenpoList.Add(it)
         Next
     End Sub
 #End Region
@@ -420,22 +420,22 @@ Public Class mFrm店舗選択
         ' EndEdit commits a checkbox the user just clicked, so it is counted. Only stores
         ' currently in the grid are returned. Zaiko is collected independently of Selected, so a
         ' store can appear in either list or in both.
-        Me._selectedData = Me._tenpoList2.Where(Function(t) t.Selected).Select(Function(t) New Tenpo With {.Cd = t.Cd, .GroupCd = t.GroupCd}).ToList()
+        Me._selectedData = Me._tenpoList.Where(Function(t) t.Selected).Select(Function(t) New Tenpo With {.Cd = t.Cd, .GroupCd = t.GroupCd}).ToList()
         '在庫フラグが立っているデータを
-        Me._zaikoSelectedData = Me._tenpoList2.Where(Function(t) t.Zaiko).Select(Function(t) New Tenpo With {.Cd = t.Cd, .GroupCd = t.GroupCd}).ToList()
+        Me._zaikoSelectedData = Me._tenpoList.Where(Function(t) t.Zaiko).Select(Function(t) New Tenpo With {.Cd = t.Cd, .GroupCd = t.GroupCd}).ToList()
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
     Private Sub ChangeSelectionAllGroup(isSelected As Boolean)
-        For Each it In Me._groupList2
+        For Each it In Me._groupList
             it.Selected = isSelected
         Next
         Me.SetTenpoListFilter()
     End Sub
 
     Private Sub ChangeSelectionAllTenpo(isSelected As Boolean)
-        For Each it In Me._tenpoList2
+        For Each it In Me._tenpoList
             it.Selected = isSelected
         Next
         ' The rebuild keeps the same rows. It only reapplies the ordering and membership by ticked
@@ -444,7 +444,7 @@ Public Class mFrm店舗選択
     End Sub
 
     Private Sub ChangeSelectionAllTenpoZaiko(isSelected As Boolean)
-        For Each it In Me._tenpoList2
+        For Each it In Me._tenpoList
             it.Zaiko = isSelected
         Next
         Me.SetTenpoListFilter()

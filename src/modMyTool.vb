@@ -225,16 +225,16 @@ Module modMyTool
         Dim txtTextBox As Control = CType(sender, Control)
 
         If txtTextBox.Enabled = True Then
-            Dim strFromTextBox As New FrmMCalendar.mFrmMCalendar
+            Dim frmCalendar As New FrmMCalendar.mFrmMCalendar
             ' The calendar opens just below the control. The text changes only when a date was
             ' chosen, in the same yyyy/MM/dd form fcCheckDate returns.
-            strFromTextBox.Location = txtTextBox.PointToScreen(New Point(0, txtTextBox.Height))
-            strFromTextBox.ShowDialog(txtTextBox.FindForm)
-            If strFromTextBox.mblnOutFlag Then
-                txtTextBox.Text = Format(strFromTextBox.mdtmOutDate, "yyyy/MM/dd")
+            frmCalendar.Location = txtTextBox.PointToScreen(New Point(0, txtTextBox.Height))
+            frmCalendar.ShowDialog(txtTextBox.FindForm)
+            If frmCalendar.mblnOutFlag Then
+                txtTextBox.Text = Format(frmCalendar.mdtmOutDate, "yyyy/MM/dd")
             End If
-            strFromTextBox.Dispose()
-            strFromTextBox = Nothing
+            frmCalendar.Dispose()
+            frmCalendar = Nothing
         End If
 
     End Sub
@@ -345,23 +345,23 @@ Module modMyTool
     End Function
 
     '半角サイズの右側パディング
-    Public Function fncPadRightByte(ByVal strSorce As String, ByVal intWidth As Integer) As String
-        Dim ret As String = strSorce
-        Dim intByteCount As Integer = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(strSorce)
+    Public Function fncPadRightByte(ByVal strSource As String, ByVal intWidth As Integer) As String
+        Dim ret As String = strSource
+        Dim intByteCount As Integer = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(strSource)
         ' Full-width characters count as 2 bytes in Shift_JIS, so "商品A" (5 bytes) padded to 8 gets
         ' 3 spaces. A longer string is returned unchanged, not cut.
-        If intWidth > intByteCount Then ret = strSorce & Space(intWidth - intByteCount)
+        If intWidth > intByteCount Then ret = strSource & Space(intWidth - intByteCount)
         fncPadRightByte = ret
     End Function
 
     '    半角サイズでトリム
-    Public Function fncTrimByteSize(ByVal strSorce As String, ByVal intWidth As Integer) As String
-        fncTrimByteSize = "" & strSorce
+    Public Function fncTrimByteSize(ByVal strSource As String, ByVal intWidth As Integer) As String
+        fncTrimByteSize = "" & strSource
         ' Characters are dropped from the end until the Shift_JIS byte count fits, so a
         ' double-byte character is never split: "A商品" at width 4 gives "A商" (3 bytes). An empty
         ' string gives "", and the first character is kept even if it alone exceeds intWidth.
-        For i As Integer = strSorce.Length To 1 Step -1
-            fncTrimByteSize = strSorce.Substring(0, i)
+        For i As Integer = strSource.Length To 1 Step -1
+            fncTrimByteSize = strSource.Substring(0, i)
             Dim intByteCount As Integer = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(fncTrimByteSize)
             If intByteCount <= intWidth Then Exit For
         Next
