@@ -21,11 +21,7 @@ Partial Public Class frmH2540HR
 
         Dim strSQL As String = ""
         Dim strWITH01 As String
-        Dim strWITH_UNI01 As String = ""
         Dim strWITH02 As String
-        Dim strWITH_UNI02 As String
-
-        strWITH_UNI02 = ""
 
         Dim int入庫期間_F As Integer
         Dim int入庫期間_T As Integer
@@ -211,7 +207,6 @@ Partial Public Class frmH2540HR
         strWITH01 &= strリポート
         strWITH01 &= "  GROUP BY A.TENPO, A.JAN                                        " & vbCrLf
 
-        strWITH_UNI01 = strWITH01
 
 
         strWITH02 = ""
@@ -313,7 +308,6 @@ Partial Public Class frmH2540HR
         strWITH02 &= strリポート
         strWITH02 &= "  GROUP BY A.TENPO, A.JAN                                        " & vbCrLf
 
-        strWITH_UNI02 = strWITH02
 
         strSQL = ""
         strSQL &= "(                                                                " & vbCrLf
@@ -333,9 +327,9 @@ Partial Public Class frmH2540HR
         strSQL &= "         , SUM(SIR3_DKEI)                AS  SIR3_DKEI           " & vbCrLf
         strSQL &= "         , SUM(SIR3_UKEI)                AS  SIR3_UKEI           " & vbCrLf
         strSQL &= "  FROM     (                                                     " & vbCrLf
-        strSQL &= strWITH_UNI01
+        strSQL &= strWITH01
         strSQL &= "UNION ALL                                                        " & vbCrLf
-        strSQL &= strWITH_UNI02
+        strSQL &= strWITH02
         strSQL &= "           )                                                     " & vbCrLf
         strSQL &= "  GROUP BY TENPO, JAN                                            " & vbCrLf
         strSQL &= ")                                                                " & vbCrLf

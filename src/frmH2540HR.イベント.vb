@@ -73,7 +73,6 @@ Partial Public Class frmH2540HR
     '*引数　　　（objMyForm 処理対象フォーム）　（UF_FLAG  1=フォームUnload)
     '**********************************************************************************
     Private Sub frmH2540HR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim vJ As FileVersionInfo
         Dim strYukoInfo_ASP As String
         gstrVER = "Ver " & ProductVersion
 
@@ -157,8 +156,7 @@ Partial Public Class frmH2540HR
         mblnModeASP = False
         ' clsCommDB.dll must be in the startup folder. GetVersionInfo throws if the file is
         ' missing, and Replace below fails if ProductVersion is Nothing.
-        vJ = FileVersionInfo.GetVersionInfo(gstrAPL_PATH & "\clsCommDB.dll")
-        strYukoInfo_ASP = vJ.ProductVersion
+        strYukoInfo_ASP = FileVersionInfo.GetVersionInfo(gstrAPL_PATH & "\clsCommDB.dll").ProductVersion
         If Val(strYukoInfo_ASP.Replace(".", "")) >= 2050 Then
             If gobjCommDB.gintSYS_TYPE = 1 Then mblnModeASP = True
         End If
@@ -461,11 +459,9 @@ Partial Public Class frmH2540HR
                 End If
 
                 '' 2020/03/19 対応 ■ＰＤＦ出力実行を追加
-                Dim mclsCommDB As clsCommDB.mclsCommDB = gobjCommDB
-                If mclsCommDB.FncGET_MSG(28, 28) Then
-                    CntFP.mcntFPstrMsg = mclsCommDB.mstrMsg_1
+                If gobjCommDB.FncGET_MSG(28, 28) Then
+                    CntFP.mcntFPstrMsg = gobjCommDB.mstrMsg_1
                 End If
-                mclsCommDB = Nothing
                 CntFP.cntsubFP_Disp(5)
                 Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
@@ -711,11 +707,8 @@ Partial Public Class frmH2540HR
     End Sub
 
     Private Sub txtTanto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTanto.KeyDown
-        Dim lngCmNO As Integer
-
         If e.KeyCode = Keys.Home Then
-            lngCmNO = 14
-            Dim lngCode As Long = fnc検索ByMasterGet(lngCmNO, lblTantoNM)
+            Dim lngCode As Long = fnc検索ByMasterGet(14, lblTantoNM)
             ' A code above -1 means one was picked. Otherwise the name is shown again from the
             ' current text.
             If -1 < lngCode Then
@@ -728,11 +721,8 @@ Partial Public Class frmH2540HR
     End Sub
 
     Private Sub txtTanto_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTanto.DoubleClick, lblTantoCD.Click
-        Dim lngCmNO As Integer
-
-        lngCmNO = 14
         If txtTanto.Enabled Then
-            Dim lngCode As Long = fnc検索ByMasterGet(lngCmNO, lblTantoNM)
+            Dim lngCode As Long = fnc検索ByMasterGet(14, lblTantoNM)
             If -1 < lngCode Then
                 txtTanto.Text = lngCode.ToString
                 btn選択_メーカー.Focus()

@@ -129,7 +129,7 @@ Partial Public Class frmH2540HR
             Dim columnHeaderCell As ColumnHeaderCell
             ' TryCast gives Nothing for header-section cells that are not column headers, and
             ' those clicks are ignored.
-            columnHeaderCell = TryCast(DirectCast(mrsMEISAI.ColumnHeaders(0), Section).Cells(e.CellIndex), ColumnHeaderCell)
+            columnHeaderCell = TryCast(mrsMEISAI.ColumnHeaders(0).Cells(e.CellIndex), ColumnHeaderCell)
             If columnHeaderCell Is Nothing Then
             Else
                 Dim dv As DataView = gdtbMain.DefaultView
@@ -154,7 +154,7 @@ Partial Public Class frmH2540HR
                 ' The Dictionary indexer throws if the key is absent, so mMEISAI_Order must hold
                 ' every non-empty SortCellName. The key is the raw cell name, so it stays "CLAS"
                 ' even though the sort uses "CLASS".
-                ASCDESC = CStr(mMEISAI_Order(columnHeaderCell.SortCellName))
+                ASCDESC = mMEISAI_Order(columnHeaderCell.SortCellName)
                 ' Any stored value other than "ASC" toggles to ASC, so a key whose value is
                 ' neither "ASC" nor "DESC" sorts ascending on the first click.
                 If ASCDESC = "ASC" Then
@@ -167,7 +167,7 @@ Partial Public Class frmH2540HR
 
                 ASCDESC = " " & ASCDESC & " "
 
-                For Each cel In (CType(mrsMEISAI.ColumnHeaders(0), Section)).Cells
+                For Each cel In mrsMEISAI.ColumnHeaders(0).Cells
                     cel.Style.BackColor = mcolHeaderBackColor
                 Next
 
@@ -182,7 +182,7 @@ Partial Public Class frmH2540HR
                 gdtbMain.Clear()
                 gdtbMain = dt
 
-                CType(mrsMEISAI.ColumnHeaders(0), Section).Cells(e.CellIndex).Style.BackColor = Color.Peru
+                mrsMEISAI.ColumnHeaders(0).Cells(e.CellIndex).Style.BackColor = Color.Peru
                 mrsMEISAI.DataSource = gdtbMain
                 mrsMEISAI.Refresh()
             End If
@@ -733,15 +733,15 @@ Partial Public Class frmH2540HR
         Else
             Dim code
             If gintSwitchMakerSiire = 0 Then
-                code = CType(DirectCast(mrsMEISAI.CurrentRow, Section).Cells("MAKER").Value, Object)
+                code = mrsMEISAI.CurrentRow.Cells("MAKER").Value
             Else
-                code = CType(DirectCast(mrsMEISAI.CurrentRow, Section).Cells("SIIRE").Value, Object)
+                code = mrsMEISAI.CurrentRow.Cells("SIIRE").Value
             End If
 
             ' The path is gstrImageUrl + code (MAKER, or SIIRE when gintSwitchMakerSiire is 1) + "\"
             ' + HINBAN + ".jpg". No separator is added after gstrImageUrl, so it must end with one.
             ' For example, code "M01" and HINBAN "A123" give "...M01\A123.jpg".
-            PictureBox1.ImageLocation = String.Format("{0}{1}\{2}.jpg", gstrImageUrl, code, CType(DirectCast(mrsMEISAI.CurrentRow, Section).Cells("HINBAN").Value, Object))
+            PictureBox1.ImageLocation = String.Format("{0}{1}\{2}.jpg", gstrImageUrl, code, mrsMEISAI.CurrentRow.Cells("HINBAN").Value)
         End If
     End Sub
 

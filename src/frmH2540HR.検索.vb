@@ -436,13 +436,10 @@ Partial Public Class frmH2540HR
 
         If gudt検索条件.lstSiireHinban Is Nothing = False AndAlso gudt検索条件.lstSiireHinban.Count <> 0 Then
 
-            Dim a = gudt検索条件.lstSiireHinban.Select(Function(x) x.ToSqlValue)
-            ' This filters on (SIIRE,HINBAN) pairs as row values. a and b are built the same way
-            ' and differ only in the alias.
-            strHINBAN = " AND (A.SIIRE,A.HINBAN) IN (" & String.Join(",", a) & ")" & vbNewLine
+            ' This filters on (SIIRE,HINBAN) pairs as row values; the two differ only in the alias.
+            strHINBAN = " AND (A.SIIRE,A.HINBAN) IN (" & String.Join(",", gudt検索条件.lstSiireHinban.Select(Function(x) x.ToSqlValue)) & ")" & vbNewLine
 
-            Dim b = gudt検索条件.lstSiireHinban.Select(Function(x) x.ToSqlValue)
-            strHINBAN2 = " AND (SYH.SIIRE,SYH.HINBAN) IN (" & String.Join(",", b) & ")" & vbNewLine
+            strHINBAN2 = " AND (SYH.SIIRE,SYH.HINBAN) IN (" & String.Join(",", gudt検索条件.lstSiireHinban.Select(Function(x) x.ToSqlValue)) & ")" & vbNewLine
         End If
 
         If gblnBumonZkubnNot2 = True Then

@@ -401,19 +401,16 @@ Partial Public Class frmH2540HR
     Private Function fncPDFFile_Out() As Integer
 
         '-- デフォルトファイル名
-        gobjCommDB.mstrCSV_Write_Title = Replace(Replace(gHeaderTitle, "　", ""), " ", "") & ("ＰＤＦ書出し")
+        gobjCommDB.mstrCSV_Write_Title = Replace(Replace(gHeaderTitle, "　", ""), " ", "") & "ＰＤＦ書出し"
         ' All output settings are assigned before pfcCSV_Write_Main runs.
         gobjCommDB.mstrCSV_Write_Path = gstrIniPDF_PATH
-        gobjCommDB.mstrCSV_Write_Name = Replace(Replace(gHeaderTitle, "　", ""), " ", "") & "_" & gstrPGMID & ("." & ("PDF"))
+        gobjCommDB.mstrCSV_Write_Name = Replace(Replace(gHeaderTitle, "　", ""), " ", "") & "_" & gstrPGMID & ".PDF"
         ' Dialog filter in display|pattern form, giving "PDFファイル(*.pdf)|*.PDF".
-        gobjCommDB.mstrCSV_Write_Filter = ("PDFファイル") & ("(*." & ("pdf") & (")|") & ("*.PDF"))
-        gobjCommDB.mstrCSV_Write_Filter_Chk = "." & ("PDF")
+        gobjCommDB.mstrCSV_Write_Filter = "PDFファイル(*.pdf)|*.PDF"
+        gobjCommDB.mstrCSV_Write_Filter_Chk = ".PDF"
 
         '-- ファイル書出処理
         gobjCommDB.pfcCSV_Write_Main()
-
-        ' OUTPUTファイル名
-        Dim pOUT_CSVFILE_Name As String = gobjCommDB.mstrCSV_Write_File_Name
 
         ' Message 29 is for success, 21 for a file held open, 23 for cancel and 20 for any other
         ' status. The panel text changes only when FncGET_MSG returns True; otherwise the old

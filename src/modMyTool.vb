@@ -110,7 +110,6 @@ Module modMyTool
         Dim intTAXNO As Integer = 1
         Dim dec税率 As Decimal = 0
         Dim strMSG As String
-        Dim int端数処理部門マスタ As Integer
 
         'Ver13
         If 0 < intBumon Then
@@ -161,12 +160,10 @@ Module modMyTool
 
         End If
 
-        int端数処理部門マスタ = int端数処理
-
 
         With gobj共通TAX
             .mdecTAXInData = dec税込額
-            .mintInType = int端数処理部門マスタ
+            .mintInType = int端数処理
             .mintInKeta = 0
             .mintTAX = dec税率
             .subTAXOut()
