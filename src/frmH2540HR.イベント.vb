@@ -247,9 +247,9 @@ Partial Public Class frmH2540HR
         rbn_SKU.Checked = gudtラジオボックス項目Data(2).mblnchkNm2_Chk
 
         '範囲売上個数
-        gudt検索条件.lngUriKosu_F = CInt(gudt項目Data(29).mlngInitFrom)
+        gudt検索条件.lngUriKosu_F = CInt(gudt項目Data(enumIndex.int売上数).mlngInitFrom)
         ' CInt throws an OverflowException if the initial value is outside the Integer range.
-        gudt検索条件.lngUriKosu_T = CInt(gudt項目Data(29).mlngInitTo)
+        gudt検索条件.lngUriKosu_T = CInt(gudt項目Data(enumIndex.int売上数).mlngInitTo)
         lbl選択件数_売上数.Text = "未設定"
 
 

@@ -476,7 +476,7 @@ Partial Public Class frmH2540HR
             drwNew("SEQ") = Cnt
             ' HINBAN is NVL'd to a single space, so Trim gives "" and the item is shown as 未登録.
             If IsDBNull(rdrTarget("HINBAN")) = True OrElse Trim(rdrTarget("HINBAN")) = "" Then
-                strMEMO = "未登録"
+                strMEMO = C_NM_NG
             Else
                 strMEMO = Trim(rdrTarget("HINBAN"))
             End If
@@ -485,7 +485,7 @@ Partial Public Class frmH2540HR
             If gudt検索条件.bln品番単位 Then
                 strMEMO = ""
                 If IsDBNull(rdrTarget("HINBAN_NM")) = True OrElse Trim(rdrTarget("HINBAN_NM")) = "" Then
-                    strMEMO = strMEMO & "未登録"
+                    strMEMO = strMEMO & C_NM_NG
                 Else
                     strMEMO = strMEMO & Trim(rdrTarget("HINBAN_NM"))
                 End If
@@ -493,7 +493,7 @@ Partial Public Class frmH2540HR
                 If gudt検索条件.blnSKU単位 Then
                     strMEMO = ""
                     If IsDBNull(rdrTarget("HINBAN_NM")) = True OrElse Trim(rdrTarget("HINBAN_NM")) = "" Then
-                        strMEMO = strMEMO & "未登録"
+                        strMEMO = strMEMO & C_NM_NG
                     Else
                         strMEMO = strMEMO & Trim(rdrTarget("HINBAN_NM"))
                     End If

@@ -171,7 +171,7 @@ Partial Public Class frmH2540HR
 
             .lbl部門.Text = gudt項目Data(6).mstrName.Trim
             .lbl品番.Text = gudt項目Data(16).mstrName.Trim
-            .lbl売上数.Text = gudt項目Data(29).mstrName.Trim
+            .lbl売上数.Text = gudt項目Data(enumIndex.int売上数).mstrName.Trim
 
 
             '　Tag設定(コード場所==KeyDownの10キー対応)
@@ -182,15 +182,15 @@ Partial Public Class frmH2540HR
             .txt投入期間_F.Tag = 20
             .txt投入期間_T.Tag = 20
             .txtTanto.Tag = 11
-            .btn選択_店舗.Tag = 1
-            .btn選択_メーカー.Tag = 8
-            .btn選択_仕入先.Tag = 7
-            .btn選択_クラス.Tag = 12
-            .btn選択_レポート.Tag = 14
-            .btn選択_シーズン.Tag = 19
-            .btn選択_部門.Tag = 6
-            .btn選択_品番.Tag = 16
-            .btn選択_売上数.Tag = 29
+            .btn選択_店舗.Tag = enumBtnIndex.btnC_店舗
+            .btn選択_メーカー.Tag = enumBtnIndex.btnC_メーカー
+            .btn選択_仕入先.Tag = enumBtnIndex.btnC_仕入先
+            .btn選択_クラス.Tag = enumBtnIndex.btnC_クラス
+            .btn選択_レポート.Tag = enumBtnIndex.btnCレポート
+            .btn選択_シーズン.Tag = enumBtnIndex.btnC_季節
+            .btn選択_部門.Tag = enumBtnIndex.btnC_部門
+            .btn選択_品番.Tag = enumBtnIndex.btnC_品番
+            .btn選択_売上数.Tag = enumIndex.int売上数
 
 
         End With

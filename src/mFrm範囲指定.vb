@@ -238,8 +238,8 @@ Public Class mFrm範囲指定Setting
     ''' The default limits span the Integer range.
     ''' </summary>
     Public Sub New(Optional title As String = "",
-                   Optional defaultFromValue As Long = -2147483648L,
-                   Optional defaultToValue As Long = 2147483647L,
+                   Optional defaultFromValue As Long = Integer.MinValue,
+                   Optional defaultToValue As Long = Integer.MaxValue,
                    Optional comment As String = "")
 
         _title = title

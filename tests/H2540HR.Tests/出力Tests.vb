@@ -107,7 +107,7 @@ Public Class 出力Tests
             Next
             Assert.Contains("ファーストセラー", strText)
             Assert.Contains("綿シャツ", strText)
-            Assert.Equal(2, strText.Split(ChrW(12)).Count(Function(s) s.Trim <> ""))
+            Assert.Equal(2, strText.Split(ControlChars.FormFeed).Count(Function(s) s.Trim <> ""))
         Finally
             frm.Close()
         End Try
