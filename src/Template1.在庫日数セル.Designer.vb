@@ -21,10 +21,10 @@ Partial Class Template1
         'CellStyle65
         '
         CellStyle65.BackColor = System.Drawing.SystemColors.Window
-        Border65.Bottom = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border65.Left = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border65.Right = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border65.Top = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
+        Border65.Bottom = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border65.Left = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border65.Right = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border65.Top = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
         CellStyle65.Border = Border65
         CellStyle65.DisabledForeColor = System.Drawing.SystemColors.GrayText
         CellStyle65.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
@@ -33,7 +33,7 @@ Partial Class Template1
         CellStyle65.ImeMode = System.Windows.Forms.ImeMode.NoControl
         CellStyle65.ImeSentenceMode = CType(2, GrapeCity.Win.MultiRow.ImeSentenceMode)
         CellStyle65.TextAlign = GrapeCity.Win.MultiRow.MultiRowContentAlignment.MiddleRight
-        CellStyle65.TextEffect = GrapeCity.Win.MultiRow.TextEffect.Embedded
+        CellStyle65.TextEffect = GrapeCity.Win.MultiRow.TextEffect.Embed
         CellStyle65.WordWrap = GrapeCity.Win.MultiRow.MultiRowTriState.True
         Me.LabelCell6.Style = CellStyle65
         Me.LabelCell6.TabIndex = 17
@@ -50,10 +50,10 @@ Partial Class Template1
         Me.WEEK0_ZAIKO_NISSU.ShowSpinButtonInEditState = False
         Me.WEEK0_ZAIKO_NISSU.Size = New System.Drawing.Size(83, 20)
         CellStyle66.BackColor = System.Drawing.SystemColors.Window
-        Border66.Bottom = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border66.Left = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border66.Right = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border66.Top = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
+        Border66.Bottom = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border66.Left = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border66.Right = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border66.Top = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
         CellStyle66.Border = Border66
         CellStyle66.DisabledForeColor = System.Drawing.SystemColors.GrayText
         CellStyle66.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
@@ -61,7 +61,7 @@ Partial Class Template1
         CellStyle66.ImeMode = System.Windows.Forms.ImeMode.NoControl
         CellStyle66.ImeSentenceMode = CType(2, GrapeCity.Win.MultiRow.ImeSentenceMode)
         CellStyle66.TextAlign = GrapeCity.Win.MultiRow.MultiRowContentAlignment.MiddleRight
-        CellStyle66.TextEffect = GrapeCity.Win.MultiRow.TextEffect.Embedded
+        CellStyle66.TextEffect = GrapeCity.Win.MultiRow.TextEffect.Embed
         Me.WEEK0_ZAIKO_NISSU.Style = CellStyle66
         Me.WEEK0_ZAIKO_NISSU.TabIndex = 18
         Me.WEEK0_ZAIKO_NISSU.Value = 123.0R
@@ -78,10 +78,10 @@ Partial Class Template1
         Me.WEEK1_ZAIKO_NISSU.ShowSpinButtonInEditState = False
         Me.WEEK1_ZAIKO_NISSU.Size = New System.Drawing.Size(83, 20)
         CellStyle67.BackColor = System.Drawing.SystemColors.Window
-        Border67.Bottom = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border67.Left = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border67.Right = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border67.Top = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
+        Border67.Bottom = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border67.Left = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border67.Right = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border67.Top = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
         CellStyle67.Border = Border67
         CellStyle67.DisabledForeColor = System.Drawing.SystemColors.GrayText
         CellStyle67.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
@@ -89,7 +89,7 @@ Partial Class Template1
         CellStyle67.ImeMode = System.Windows.Forms.ImeMode.NoControl
         CellStyle67.ImeSentenceMode = CType(2, GrapeCity.Win.MultiRow.ImeSentenceMode)
         CellStyle67.TextAlign = GrapeCity.Win.MultiRow.MultiRowContentAlignment.MiddleRight
-        CellStyle67.TextEffect = GrapeCity.Win.MultiRow.TextEffect.Embedded
+        CellStyle67.TextEffect = GrapeCity.Win.MultiRow.TextEffect.Embed
         Me.WEEK1_ZAIKO_NISSU.Style = CellStyle67
         Me.WEEK1_ZAIKO_NISSU.TabIndex = 19
         Me.WEEK1_ZAIKO_NISSU.Value = 123.0R
@@ -106,10 +106,10 @@ Partial Class Template1
         Me.WEEK2_ZAIKO_NISSU.ShowSpinButtonInEditState = False
         Me.WEEK2_ZAIKO_NISSU.Size = New System.Drawing.Size(83, 20)
         CellStyle68.BackColor = System.Drawing.SystemColors.Window
-        Border68.Bottom = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border68.Left = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border68.Right = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border68.Top = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
+        Border68.Bottom = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border68.Left = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border68.Right = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border68.Top = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
         CellStyle68.Border = Border68
         CellStyle68.DisabledForeColor = System.Drawing.SystemColors.GrayText
         CellStyle68.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
@@ -117,7 +117,7 @@ Partial Class Template1
         CellStyle68.ImeMode = System.Windows.Forms.ImeMode.NoControl
         CellStyle68.ImeSentenceMode = CType(2, GrapeCity.Win.MultiRow.ImeSentenceMode)
         CellStyle68.TextAlign = GrapeCity.Win.MultiRow.MultiRowContentAlignment.MiddleRight
-        CellStyle68.TextEffect = GrapeCity.Win.MultiRow.TextEffect.Embedded
+        CellStyle68.TextEffect = GrapeCity.Win.MultiRow.TextEffect.Embed
         Me.WEEK2_ZAIKO_NISSU.Style = CellStyle68
         Me.WEEK2_ZAIKO_NISSU.TabIndex = 20
         Me.WEEK2_ZAIKO_NISSU.Value = 123.0R
@@ -134,10 +134,10 @@ Partial Class Template1
         Me.WEEK3_ZAIKO_NISSU.ShowSpinButtonInEditState = False
         Me.WEEK3_ZAIKO_NISSU.Size = New System.Drawing.Size(83, 20)
         CellStyle69.BackColor = System.Drawing.SystemColors.Window
-        Border69.Bottom = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border69.Left = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border69.Right = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
-        Border69.Top = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hairline, System.Drawing.Color.LightGray)
+        Border69.Bottom = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border69.Left = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border69.Right = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
+        Border69.Top = New GrapeCity.Win.MultiRow.Line(GrapeCity.Win.MultiRow.LineStyle.Hair, System.Drawing.Color.LightGray)
         CellStyle69.Border = Border69
         CellStyle69.DisabledForeColor = System.Drawing.SystemColors.GrayText
         CellStyle69.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
@@ -145,7 +145,7 @@ Partial Class Template1
         CellStyle69.ImeMode = System.Windows.Forms.ImeMode.NoControl
         CellStyle69.ImeSentenceMode = CType(2, GrapeCity.Win.MultiRow.ImeSentenceMode)
         CellStyle69.TextAlign = GrapeCity.Win.MultiRow.MultiRowContentAlignment.MiddleRight
-        CellStyle69.TextEffect = GrapeCity.Win.MultiRow.TextEffect.Embedded
+        CellStyle69.TextEffect = GrapeCity.Win.MultiRow.TextEffect.Embed
         Me.WEEK3_ZAIKO_NISSU.Style = CellStyle69
         Me.WEEK3_ZAIKO_NISSU.TabIndex = 21
         Me.WEEK3_ZAIKO_NISSU.Value = 123.0R

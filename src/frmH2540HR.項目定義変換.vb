@@ -6,8 +6,8 @@ Imports GrapeCity.ActiveReports.Export.Pdf
 Imports GrapeCity.ActiveReports.Export.Document
 Imports GrapeCity.ActiveReports.Document.Section
 
-Imports H2540HR.clsCommDB
-Imports H2540HR.FrmMCalendar
+Imports clsCommDB
+Imports FrmMCalendar
 Imports System.Windows.Forms
 
 Partial Public Class frmH2540HR

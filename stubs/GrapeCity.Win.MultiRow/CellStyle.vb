@@ -47,7 +47,6 @@ Namespace GrapeCity.Win.MultiRow
     Public Enum LineStyle
         Thin
         Hair
-        Hairline
     End Enum
 
     Public Enum MultiRowContentAlignment
@@ -69,7 +68,6 @@ Namespace GrapeCity.Win.MultiRow
         Flat
         Inset
         Embed
-        Embedded
     End Enum
 
     Public Enum MultiRowTextImageRelation
