@@ -126,21 +126,21 @@ Public Class mFrm仕入先品番選択
     ''' <summary>
     ''' 戻るボタン押下時の処理
     ''' </summary>
-    Private Sub cmdExit_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         Call Exited()
     End Sub
 
     ''' <summary>
     ''' 削除ボタン押下時の処理
     ''' </summary>
-    Private Sub cmdClear_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd削除.Click
+    Private Sub cmd削除_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd削除.Click
         Call Delete()
     End Sub
 
     ''' <summary>
     ''' 決定ボタン押下時の処理
     ''' </summary>
-    Private Sub cmdSelect_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd選択.Click
+    Private Sub cmd選択_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd選択.Click
         Call Selected()
     End Sub
 

@@ -353,7 +353,7 @@ Public Class mFrm店舗選択
 
 
 #Region "   Handle  "
-    Private Sub cmdExit_Click1(sender As Object, e As EventArgs) Handles cmdExit.Click
+    Private Sub cmdExit_Click(sender As Object, e As EventArgs) Handles cmdExit.Click
         Me.Exited()
     End Sub
 
@@ -365,11 +365,11 @@ Public Class mFrm店舗選択
         Call Me.ChangeSelectionAllGroup(False)
     End Sub
 
-    Private Sub cmd全選択_Click(sender As Object, e As EventArgs) Handles cmd店舗全選択.Click
+    Private Sub cmd店舗全選択_Click(sender As Object, e As EventArgs) Handles cmd店舗全選択.Click
         Call Me.ChangeSelectionAllTenpo(True)
     End Sub
 
-    Private Sub cmd全解除_Click(sender As Object, e As EventArgs) Handles cmd店舗全解除.Click
+    Private Sub cmd店舗全解除_Click(sender As Object, e As EventArgs) Handles cmd店舗全解除.Click
         Call Me.ChangeSelectionAllTenpo(False)
     End Sub
     Private Sub cmd在庫有全選択_Click(sender As Object, e As EventArgs) Handles cmd在庫有全選択.Click
@@ -384,7 +384,7 @@ Public Class mFrm店舗選択
 #End Region
 
 #Region "   Control Method  "
-    Private Sub cmdSelect_Click(sender As Object, e As EventArgs) Handles cmd選択.Click
+    Private Sub cmd選択_Click(sender As Object, e As EventArgs) Handles cmd選択.Click
         Call Me.Selected()
     End Sub
 

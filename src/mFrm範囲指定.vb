@@ -112,15 +112,15 @@ Public Class mFrm範囲指定
         End Select
     End Sub
 
-    Private Sub cmdExit_Click1(sender As Object, e As EventArgs) Handles cmdExit.Click
+    Private Sub cmdExit_Click(sender As Object, e As EventArgs) Handles cmdExit.Click
         Exited()
     End Sub
 
-    Private Sub cmdClear_Click1(sender As Object, e As EventArgs) Handles cmdクリア.Click
+    Private Sub cmdクリア_Click(sender As Object, e As EventArgs) Handles cmdクリア.Click
         Cleared()
     End Sub
 
-    Private Sub cmdSelect_Click1(sender As Object, e As EventArgs) Handles cmd選択.Click
+    Private Sub cmd選択_Click(sender As Object, e As EventArgs) Handles cmd選択.Click
         Selected()
     End Sub
 

@@ -5,13 +5,13 @@ Public Class 条件Tests
     Implements IDisposable
 
     ' 思わぬメッセージで止まらないよう、続けて２回見えた MsgBox は閉じて記録し、終わりに失敗とする
-    Private ReadOnly mtmr番 As New Timer With {.Interval = 500}
+    Private ReadOnly mtmr監視 As New Timer With {.Interval = 500}
     Private mlst前回 As New List(Of Form)
     Private ReadOnly mlst想定外 As New List(Of String)
 
     Public Sub New()
         Dim typ As Type = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic)
-        AddHandler mtmr番.Tick, Sub()
+        AddHandler mtmr監視.Tick, Sub()
                                   Dim lst As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(f) typ.IsInstanceOfType(f) AndAlso f.Visible).ToList()
                                   For Each f As Form In lst.Intersect(mlst前回).ToList()
                                       mlst想定外.Add(CStr(typ.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
@@ -19,11 +19,11 @@ Public Class 条件Tests
                                   Next
                                   mlst前回 = lst
                               End Sub
-        mtmr番.Start()
+        mtmr監視.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        mtmr番.Dispose()
+        mtmr監視.Dispose()
         Assert.Empty(mlst想定外)
     End Sub
 

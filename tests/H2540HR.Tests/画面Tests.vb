@@ -4,7 +4,7 @@ Imports System.Reflection
 
 Public Class 画面Tests
 
-    Private Const WM_KEYDOWN As Integer = &H100, WM_KEYUP As Integer = &H101
+    Private Const WM_KEYDOWN As Integer = &H100
     Private Const WM_LBUTTONDOWN As Integer = &H201, WM_LBUTTONUP As Integer = &H202
 
     ''' <summary>2 品番（2 SKU）の商品と売上を入れて画面を開き、F12 で検索する。</summary>
@@ -31,9 +31,9 @@ Public Class 画面Tests
         subメッセージ(frm.ActiveControl, WM_KEYDOWN, key)
     End Sub
 
-    ''' <summary>キーパネルの n 番目のボタンをマウスでクリックする。</summary>
-    Private Shared Sub subクリック(ByVal frm As frmH2540HR, ByVal n As Integer)
-        Dim btn As Button = frm.CntFP.Controls.OfType(Of Button).ElementAt(n - 1)
+    ''' <summary>キーパネルの intBtn 番目のボタンをマウスでクリックする。</summary>
+    Private Shared Sub subクリック(ByVal frm As frmH2540HR, ByVal intBtn As Integer)
+        Dim btn As Button = frm.CntFP.Controls.OfType(Of Button).ElementAt(intBtn - 1)
         subメッセージ(btn, WM_LBUTTONDOWN, 1, 10 + 10 * 65536)
         subメッセージ(btn, WM_LBUTTONUP, 0, 10 + 10 * 65536)
     End Sub

@@ -32,7 +32,7 @@ Namespace My.Resources
         
         '''<summary>
         '''  すべてについて、現在のスレッドの CurrentUICulture プロパティをオーバーライドします
-        '''  現在のスレッドの CurrentUICulture プロパティをオーバーライドします。
+        '''  これは、この厳密に型指定されたリソース クラスを使用したすべてのリソース ルックアップで行われます。
         '''</summary>
         <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Friend Property Culture() As Global.System.Globalization.CultureInfo
