@@ -437,9 +437,10 @@ Partial Public Class frmH2540HR
         If gudt検索条件.lstSiireHinban Is Nothing = False AndAlso gudt検索条件.lstSiireHinban.Count <> 0 Then
 
             ' This filters on (SIIRE,HINBAN) pairs as row values; the two differ only in the alias.
-            strHINBAN = " AND (A.SIIRE,A.HINBAN) IN (" & String.Join(",", gudt検索条件.lstSiireHinban.Select(Function(x) x.ToSqlValue)) & ")" & vbNewLine
+            Dim strPairs As String = String.Join(",", gudt検索条件.lstSiireHinban.Select(Function(x) x.ToSqlValue))
+            strHINBAN = " AND (A.SIIRE,A.HINBAN) IN (" & strPairs & ")" & vbNewLine
 
-            strHINBAN2 = " AND (SYH.SIIRE,SYH.HINBAN) IN (" & String.Join(",", gudt検索条件.lstSiireHinban.Select(Function(x) x.ToSqlValue)) & ")" & vbNewLine
+            strHINBAN2 = " AND (SYH.SIIRE,SYH.HINBAN) IN (" & strPairs & ")" & vbNewLine
         End If
 
         If gblnBumonZkubnNot2 = True Then
